@@ -1,0 +1,7 @@
+''' <summary>
+''' Has no members. The type is named EmailSettingClass, unlike its file.
+''' </summary>
+<Serializable()> _
+Public Class EmailSettingClass
+
+End Class

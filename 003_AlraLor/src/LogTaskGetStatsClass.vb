@@ -1,0 +1,21 @@
+''' <summary>
+''' Sent to a client which wants to access statistics on a specific log task group.
+''' </summary>
+<Serializable()> Public Class LogTaskGetStatsClass
+   ''' <summary>
+   ''' TaskId is carried as a String rather than a Guid.
+   ''' </summary>
+   Public Property TaskId As String
+End Class
+
+''' <summary>
+''' Sent to the client by the server in response to logtaskgroup.getstats.
+''' </summary>
+<Serializable()> Public Class LogTaskGetStatsResultClass
+   ''' <summary>
+   ''' A default instance has both dates at DateTime.MinValue and Rows at 0.
+   ''' </summary>
+   Public Property MaxDate As DateTime
+   Public Property MinDate As DateTime
+   Public Property Rows As Integer
+End Class

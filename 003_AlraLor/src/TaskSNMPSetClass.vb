@@ -1,0 +1,17 @@
+<Serializable()> Public Class TaskSNMPSetClass
+    Inherits TaskSNMPCommonClass
+    Implements ICloneable
+
+    ''' <summary>
+    ''' MemberwiseClone is shallow: VariableBindings and the passphrase arrays stay shared with the
+    ''' source.
+    ''' </summary>
+    Public Function Clone() As Object Implements ICloneable.Clone
+        Return Me.MemberwiseClone()
+    End Function
+
+    Public Function CloneType() As TaskSNMPSetClass
+        Return CType(Me.Clone, TaskSNMPSetClass)
+    End Function
+
+End Class

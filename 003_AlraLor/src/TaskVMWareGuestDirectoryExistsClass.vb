@@ -1,0 +1,22 @@
+''' <summary>
+''' Folder is the only added setting. A shallow clone shares nothing mutable with the original.
+''' </summary>
+Public Class TaskVMWareGuestDirectoryExistsClass
+    Inherits TaskVMWareSharedClass
+    Implements ICloneable
+
+    Public Property Folder As String
+
+#Region "Standard cloning functions"
+
+    Public Function Clone() As Object Implements System.ICloneable.Clone
+        Return MemberwiseClone()
+    End Function
+
+    Public Shadows Function CloneType() As TaskVMWareGuestDirectoryExistsClass
+        Return DirectCast(Clone, TaskVMWareGuestDirectoryExistsClass)
+    End Function
+
+#End Region
+
+End Class

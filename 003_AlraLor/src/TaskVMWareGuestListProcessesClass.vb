@@ -1,0 +1,20 @@
+''' <summary>
+''' No added settings. A shallow clone of the inherited immutable values is a full copy.
+''' </summary>
+Public Class TaskVMWareGuestListProcessesClass
+    Inherits TaskVMWareSharedClass
+    Implements System.ICloneable
+
+#Region "Standard cloning functions"
+
+    Public Function Clone() As Object Implements System.ICloneable.Clone
+        Return MemberwiseClone()
+    End Function
+
+    Public Shadows Function CloneType() As TaskVMWareGuestListProcessesClass
+        Return DirectCast(Clone, TaskVMWareGuestListProcessesClass)
+    End Function
+
+#End Region
+
+End Class
