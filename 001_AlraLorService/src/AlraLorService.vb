@@ -36,7 +36,7 @@ Public Class AlraLorService
         If Not CheckIfRunning() Then
             Dim p As New ProcessStartInfo()
             p.UseShellExecute = False
-            p.FileName = "alralor.exe"
+            p.FileName = "AlraLor.exe"
             ' The integer is converted to the argument string "1".
             p.Arguments = 1
             Process.Start(p)

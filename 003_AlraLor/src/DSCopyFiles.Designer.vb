@@ -240,6 +240,8 @@ Partial Public Class DSCopyFiles
         Return type
     End Function
     
+    Public Delegate Sub CopyFilesRowChangeEventHandler(ByVal sender As Object, ByVal e As CopyFilesRowChangeEvent)
+    
     '''<summary>
     '''Represents the strongly named DataTable class.
     '''</summary>

@@ -42,7 +42,7 @@ Public Class ExitCodeCollectionClass
         End Set
     End Property
 
-    <Xml.Serialization.XmlIgnore()> Public Property ExitCodesIndex() As Dictionary(Of Integer, ExitCodeClass)
+    <System.Xml.Serialization.XmlIgnore()> Public Property ExitCodesIndex() As Dictionary(Of Integer, ExitCodeClass)
         Get
             Return dicExitCodesIndex
         End Get

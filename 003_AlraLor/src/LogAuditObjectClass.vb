@@ -107,7 +107,7 @@ Public Class LogAuditObjectClass
     ''' XmlIgnore affects only XmlSerializer. Because the class is also marked Serializable,
     ''' field-based serializers such as the binary formatter still write strJobId.
     ''' </summary>
-    <Xml.Serialization.XmlIgnore()> _
+    <System.Xml.Serialization.XmlIgnore()> _
     Property JobId() As String
         Get
             Return Me.strJobId
@@ -121,7 +121,7 @@ Public Class LogAuditObjectClass
     ''' <summary>
     ''' Like JobId, this is left out of XML output only and is an empty string until set.
     ''' </summary>
-    <Xml.Serialization.XmlIgnore()> _
+    <System.Xml.Serialization.XmlIgnore()> _
     Property JobName() As String
         Get
             Return Me.strJobName

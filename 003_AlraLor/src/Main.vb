@@ -52,6 +52,22 @@ Module Main
     ''' Three entries, matching status values 0 to 2.
     ''' </summary>
     Public STATUS(2) As StatusCode
+
+    ''' <summary>
+    ''' Job status values as the main window names them; each indexes STATUS.
+    ''' </summary>
+    Public Enum STATUSID
+        Inactive = 0
+        Waiting = 1
+    End Enum
+
+    ''' <summary>
+    ''' Job status values as the job editor names them; each indexes STATUS.
+    ''' </summary>
+    Public Enum cronStatus
+        Disabled = 0
+        Enabled = 1
+    End Enum
     Public intLastMinute, intThisMonth, intThisDay, intThisWeekday, intThisHour, intThisMinute, intThisSecond As Integer
 
     Public strStatusText As String

@@ -6,11 +6,11 @@ Public Class TaskDesktopMacroClass
     ''' XmlSerializer needs each concrete Command type listed here to write or read the list. A new
     ''' Command subclass without its own XmlArrayItem makes serialization fail.
     ''' </summary>
-    <Xml.Serialization.XmlArray(elementname:="Commands"), _
-    Xml.Serialization.XmlArrayItem(GetType(MouseClick), elementname:="MouseClick"), _
-    Xml.Serialization.XmlArrayItem(GetType(MouseMove), elementname:="MouseMove"), _
-    Xml.Serialization.XmlArrayItem(GetType(Delay), elementname:="Delay"), _
-    Xml.Serialization.XmlArrayItem(GetType(KeyStrokes), elementname:="KeyStrokes")> _
+    <System.Xml.Serialization.XmlArray(elementname:="Commands"), _
+    System.Xml.Serialization.XmlArrayItem(GetType(MouseClick), elementname:="MouseClick"), _
+    System.Xml.Serialization.XmlArrayItem(GetType(MouseMove), elementname:="MouseMove"), _
+    System.Xml.Serialization.XmlArrayItem(GetType(Delay), elementname:="Delay"), _
+    System.Xml.Serialization.XmlArrayItem(GetType(KeyStrokes), elementname:="KeyStrokes")> _
     Public Property Commands() As List(Of Command)
         Get
             Return _Commands
@@ -75,7 +75,7 @@ Public Class TaskDesktopMacroClass
         High
         Ultra
     End Enum
-    <Xml.Serialization.XmlIgnore()> _
+    <System.Xml.Serialization.XmlIgnore()> _
     Public Duration As TimeSpan
 
     ''' <summary>
@@ -83,7 +83,7 @@ Public Class TaskDesktopMacroClass
     ''' instead. For example, one minute thirty seconds round-trips as "00:01:30". An empty or
     ''' malformed element makes TimeSpan.Parse throw.
     ''' </summary>
-    <Xml.Serialization.XmlElement("Duration")> _
+    <System.Xml.Serialization.XmlElement("Duration")> _
     Public Property XMLDuration() As String
         Get
             Return Duration.ToString

@@ -1,0 +1,23 @@
+Public Class MainWindowTests
+
+    Public Sub New()
+        TestProgram.Prepare()
+    End Sub
+
+    <Fact>
+    Public Sub ListsTheJobsOfJobsXmlWithTheirStatus()
+        TestProgram.WriteJobs(TestProgram.NewJob("backup", True), TestProgram.NewJob("report", False))
+        Dim window As AlraLor.frmMain = TestProgram.StartMainWindow()
+        Try
+            Assert.Equal(2, window.lvJobs.Items.Count)
+            Assert.Equal("backup", window.lvJobs.Items(0).Text)
+            Assert.Equal("Active", window.lvJobs.Items(0).SubItems(1).Text)
+            Assert.Equal("Job backup", window.lvJobs.Items(0).SubItems(2).Text)
+            Assert.Equal("Inactive", window.lvJobs.Items(1).SubItems(1).Text)
+            Assert.Equal("AlraLor, version: " & AlraLor.Main.strVersion, window.Text)
+        Finally
+            TestProgram.CloseMainWindow()
+        End Try
+    End Sub
+
+End Class
