@@ -721,6 +721,18 @@ Public Class TaskFileCommonClass
         <System.ComponentModel.Description("Do not overwrite")> _
         NotOverwrite
     End Enum
+
+    Public Enum FolderProcessOptionsT
+        Folders
+    End Enum
+
+    Public Enum FileSystemRightsT
+        FullControl
+    End Enum
+
+    Public Enum AccessControlT
+        Allow
+    End Enum
 End Class
 #End Region
 

@@ -153,15 +153,15 @@ Public Class InternalResultObjectClass
         End Set
     End Property
     Private typConnection As ConnectionClass
-    Property Notification() As NotificationClass
+    Property Notification() As TaskNotificationClass
         Get
             Return typNotification
         End Get
-        Set(ByVal value As NotificationClass)
+        Set(ByVal value As TaskNotificationClass)
             typNotification = value
         End Set
     End Property
-    Private typNotification As NotificationClass
+    Private typNotification As TaskNotificationClass
     Property NetworkDrive() As NetworkDriveClass
         Get
             Return typNetworkDrive

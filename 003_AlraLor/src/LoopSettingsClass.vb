@@ -150,8 +150,8 @@ Public Class LoopSettingsClass
         Return Me.MemberwiseClone()
     End Function
 
-    Public Function CloneType() As ConditionVariableClass
-        Return DirectCast(Me.Clone(), ConditionVariableClass)
+    Public Function CloneType() As LoopSettingsClass
+        Return DirectCast(Me.Clone(), LoopSettingsClass)
     End Function
 
 #End Region

@@ -22,7 +22,7 @@ Public Class SQLEventClass
 
     Public Property LastValueSet As Boolean
     Public Property LastValue As Object = Nothing
-    Public Property SameAsLastResultAction As TriggerClass.TriggerActionT = TriggerClass.TriggerActionT.FireTrigger
+    Public Property SameAsLastResultAction As TriggerClass.TimeOutActionT = TriggerClass.TimeOutActionT.FireTrigger
 
 #Region "Standard cloning functions"
 

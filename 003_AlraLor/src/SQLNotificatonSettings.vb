@@ -57,6 +57,13 @@ Public Class SQLParameterClass
             _Value = Value
         End Set
     End Property
+
+    ''' <summary>
+    ''' A shallow copy is complete here, because the fields are strings and enums.
+    ''' </summary>
+    Public Function CloneType() As SQLParameterClass
+        Return DirectCast(Me.MemberwiseClone(), SQLParameterClass)
+    End Function
 End Class
 
 ''' <summary>

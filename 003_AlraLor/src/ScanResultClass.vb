@@ -20,7 +20,7 @@ Public Class ScanResultClass
     ''' Windows and edition versions start at their Unknown members, and both architectures start at
     ''' xUnknown. A partly filled result therefore reads as unknown rather than as a real value.
     ''' </summary>
-    Private typWindowsVersion As Messages.OperativeSystemInfoClass.WindowsVersionT = Messages.OperativeSystemInfoClass.WindowsVersionT.WindowsUnknown
+    Private typWindowsVersion As Messages.OperativeSystemInfoClass.OperativeSystemT = Messages.OperativeSystemInfoClass.OperativeSystemT.WindowsUnknown
     Private typEditionVersion As Messages.OperativeSystemInfoClass.EditionVersionT = Messages.OperativeSystemInfoClass.EditionVersionT.Unknown
     Private typOSArchitecture As EnumClass.ArchitectureT = EnumClass.ArchitectureT.xUnknown
     Private typProcessorArchitecture As EnumClass.ArchitectureT = EnumClass.ArchitectureT.xUnknown
@@ -99,11 +99,11 @@ Public Class ScanResultClass
         End Set
     End Property
 
-    Public Property WindowsVersion() As Messages.OperativeSystemInfoClass.WindowsVersionT
+    Public Property WindowsVersion() As Messages.OperativeSystemInfoClass.OperativeSystemT
         Get
             Return typWindowsVersion
         End Get
-        Set(ByVal value As Messages.OperativeSystemInfoClass.WindowsVersionT)
+        Set(ByVal value As Messages.OperativeSystemInfoClass.OperativeSystemT)
             typWindowsVersion = value
         End Set
     End Property

@@ -183,6 +183,19 @@ Public Class SecPermissionsClass
     Me.Certificates.Read = SecSettingClass.SecSettingT.Yes
 
   End Sub
+
+  ''' <summary>
+  ''' Each area gets its own copy of its settings, so a right changed on the copy leaves this set as
+  ''' it was.
+  ''' </summary>
+  Public Function CloneType() As SecPermissionsClass
+    Dim copy As SecPermissionsClass = DirectCast(Me.MemberwiseClone(), SecPermissionsClass)
+    For Each area As System.Reflection.FieldInfo In GetType(SecPermissionsClass).GetFields()
+      Dim setting As SecSettingClass = DirectCast(area.GetValue(Me), SecSettingClass)
+      area.SetValue(copy, New SecSettingClass With {.Add = setting.Add, .Edit = setting.Edit, .Read = setting.Read, .Delete = setting.Delete, .Execute = setting.Execute})
+    Next
+    Return copy
+  End Function
 End Class
 ''' <summary>
 ''' Specific security settings class

@@ -521,8 +521,53 @@ Public Class TaskClass
 
     End Sub
 
+    ''' <summary>
+    ''' A new list with the same strings, so adding to or removing from the copy leaves the
+    ''' original alone.
+    ''' </summary>
+    Public Shared Function CloneList(ByVal stringList As List(Of String)) As List(Of String)
+        Return New List(Of String)(stringList)
+    End Function
+
+    ''' <summary>
+    ''' A new list of copies of each pair, in order.
+    ''' </summary>
+    Public Shared Function CloneStringKeyValuePairList(ByVal pairList As List(Of StringKeyValuePair)) As List(Of StringKeyValuePair)
+        Dim lst As New List(Of StringKeyValuePair)
+        For Each pair As StringKeyValuePair In pairList
+            lst.Add(pair.CloneType)
+        Next
+        Return lst
+    End Function
+
+    ''' <summary>
+    ''' A new list of copies of each field value, in order.
+    ''' </summary>
+    Public Shared Function CloneFieldValueList(ByVal fieldList As List(Of FieldValueClass)) As List(Of FieldValueClass)
+        Dim lst As New List(Of FieldValueClass)
+        For Each field As FieldValueClass In fieldList
+            lst.Add(field.CloneType)
+        Next
+        Return lst
+    End Function
+
+    ''' <summary>
+    ''' A new list of copies of each pair, in order.
+    ''' </summary>
+    Public Shared Function CloneBooleanKeyValuePairList(ByVal pairList As List(Of BooleanKeyValuePair)) As List(Of BooleanKeyValuePair)
+        Dim lst As New List(Of BooleanKeyValuePair)
+        For Each pair As BooleanKeyValuePair In pairList
+            lst.Add(pair.CloneType)
+        Next
+        Return lst
+    End Function
+
 
 #End Region
+
+    Enum TaskResultT
+        Success
+    End Enum
 
     ''' <summary>
     ''' Members take their values by position, from Execute = 0 to Registry = 46. Binary

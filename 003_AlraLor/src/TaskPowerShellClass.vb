@@ -3,6 +3,10 @@
 ''' copy method.
 ''' </summary>
 <Serializable()> Public Class TaskPowerShellClass
+   Public Enum PowerShellAuthenticationMechanismT
+      [Default]
+   End Enum
+
    ''' <summary>
    ''' Execute script
    ''' </summary>

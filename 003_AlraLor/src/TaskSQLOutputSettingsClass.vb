@@ -18,6 +18,7 @@ Public Class TaskSQLOutputSettingsClass
         Pipe = 3
         Tab = 4
         Blankspace = 5
+        CrLf = 6
     End Enum
 
     ''' <summary>
@@ -76,6 +77,29 @@ Public Class TaskSQLOutputSettingsClass
     ''' <summary>
     ''' All fields are enums, Booleans or a string, so the copy is independent.
     ''' </summary>
+    ''' <summary>
+    ''' The characters that a field separator stands for, e.g. "," for Comma, and a carriage return
+    ''' and a line feed for CrLf.
+    ''' </summary>
+    Public Shared Function GetFieldSeparatorAsString(ByVal separator As FieldSeparatorCharT) As String
+        Select Case separator
+            Case FieldSeparatorCharT.Colon
+                Return ":"
+            Case FieldSeparatorCharT.Semicolon
+                Return ";"
+            Case FieldSeparatorCharT.Comma
+                Return ","
+            Case FieldSeparatorCharT.Pipe
+                Return "|"
+            Case FieldSeparatorCharT.Tab
+                Return vbTab
+            Case FieldSeparatorCharT.Blankspace
+                Return " "
+            Case Else
+                Return vbCrLf
+        End Select
+    End Function
+
     Public Function Clone() As Object Implements ICloneable.Clone
         Return Me.MemberwiseClone
     End Function

@@ -5,6 +5,10 @@
 Public Class TaskSSISClass
     Implements ICloneable
 
+    Enum SQLServerVersionT
+        SQL2005
+    End Enum
+
     Enum SSISPackageLocationT
         File
         Database

@@ -168,6 +168,27 @@ Public Class TriggerClass
     Public TTime As TimeClass
 #End Region
 
+#Region "Images"
+    ''' <summary>
+    ''' The image shown for an event trigger of the given kind.
+    ''' </summary>
+    Public Shared Function GetEventTriggerImage(ByVal eventType As EventClass.EventTy) As Image
+        Select Case eventType
+            Case EventClass.EventTy.Service
+                Return My.Resources.TriggerService
+            Case EventClass.EventTy.File
+                Return My.Resources.TriggerFile
+            Case EventClass.EventTy.Process
+                Return My.Resources.TriggerProcess
+            Case EventClass.EventTy.Registry
+                Return My.Resources.TriggerRegistry
+            Case EventClass.EventTy.EventLog
+                Return My.Resources.TriggerEventLog
+        End Select
+        Return My.Resources.TriggerAlraLor
+    End Function
+#End Region
+
 #Region "Clone"
     Public Function CloneType() As TriggerClass
         Return DirectCast(Clone(), TriggerClass)

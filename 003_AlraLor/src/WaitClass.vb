@@ -50,7 +50,7 @@ Public Class WaitClass
     End Property
 #End Region
 
-    Public Function CloneType() As TimeOutClass
-        Return DirectCast(MemberwiseClone(), TimeOutClass)
+    Public Function CloneType() As WaitClass
+        Return DirectCast(MemberwiseClone(), WaitClass)
     End Function
 End Class

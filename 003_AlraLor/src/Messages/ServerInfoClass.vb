@@ -23,6 +23,10 @@ Namespace Messages
             <System.ComponentModel.Description("Unkown Windows")> WindowsUnknown
         End Enum
 
+        Public Enum EditionVersionT
+            Unknown
+        End Enum
+
         Public Property Name As String
         Public Property ServicePack As String
         Public Property Architecture As String

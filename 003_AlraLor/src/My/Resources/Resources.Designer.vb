@@ -40,6 +40,202 @@ Namespace My.Resources
             End Set
         End Property
         
+        Friend ReadOnly Property AuditCertificate() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditCertificate", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditCondition() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditCondition", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditConnection() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditConnection", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditCredential() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditCredential", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditEventActivate() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditEventActivate", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditEventAdd() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditEventAdd", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditEventConnect() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditEventConnect", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditEventDeactivate() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditEventDeactivate", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditEventDelete() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditEventDelete", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditEventDisconnect() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditEventDisconnect", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditEventImportSettings() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditEventImportSettings", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditEventRun() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditEventRun", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditEventServerOff() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditEventServerOff", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditEventServerOn() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditEventServerOn", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditEventStop() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditEventStop", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditEventUpdate() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditEventUpdate", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditJob() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditJob", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditNetworkDrive() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditNetworkDrive", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditNotification() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditNotification", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditPGPKeyRing() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditPGPKeyRing", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditServer() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditServer", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditSettings() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditSettings", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditTask() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditTask", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditTimeException() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditTimeException", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditTrigger() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditTrigger", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditUser() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditUser", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditUserGroup() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditUserGroup", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AuditUserVariable() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("AuditUserVariable", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
         Friend ReadOnly Property TaskADCreateGroup() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("TaskADCreateGroup", resourceCulture)
@@ -932,6 +1128,62 @@ Namespace My.Resources
         Friend ReadOnly Property TranslationTree() As String
             Get
                 Return ResourceManager.GetString("TranslationTree", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property TriggerAlraLor() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("TriggerAlraLor", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property TriggerCustom() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("TriggerCustom", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property TriggerEventLog() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("TriggerEventLog", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property TriggerFile() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("TriggerFile", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property TriggerInterval() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("TriggerInterval", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property TriggerProcess() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("TriggerProcess", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property TriggerRegistry() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("TriggerRegistry", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property TriggerService() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("TriggerService", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
             End Get
         End Property
     End Module

@@ -1,0 +1,6 @@
+''' <summary>
+''' Information about one execution of a task.
+''' </summary>
+<Serializable()> _
+Public Class ExecutionContextClass
+End Class

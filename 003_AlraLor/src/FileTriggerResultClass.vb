@@ -1,0 +1,6 @@
+''' <summary>
+''' What a file trigger found.
+''' </summary>
+<Serializable()> _
+Public Class FileTriggerResultClass
+End Class
