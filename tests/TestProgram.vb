@@ -5,26 +5,22 @@ Imports System.Xml.Serialization
 
 ''' <summary>
 ''' Sets the program up as its install does, in the folder it runs from (Application.StartupPath):
-''' a log folder, no jobs.xml, settings in a registry of the tests' own, and a service table of the
-''' tests' own that holds the AlraLor service.
+''' a log folder, no jobs.xml, its settings, and the AlraLor service in the service table. The
+''' registry and the service table are the tests' own (test.runsettings).
 ''' </summary>
 Public Module TestProgram
 
-    Public ReadOnly TestFolder As String = Path.Combine(Path.GetTempPath(), "alralor-tests-" & Process.GetCurrentProcess().Id)
-    Public ReadOnly ServiceTableFile As String = Path.Combine(TestFolder, "services.tab")
+    Public ReadOnly ServiceTableFile As String = Environment.GetEnvironmentVariable("SERVICE_TABLE")
     Public ReadOnly JobsFile As String = Path.Combine(Application.StartupPath, "jobs.xml")
 
     Public Sub Prepare()
-        If Not Directory.Exists(TestFolder) Then
-            Directory.CreateDirectory(TestFolder)
-            Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", Path.Combine(TestFolder, "registry"))
-            Environment.SetEnvironmentVariable("SERVICE_TABLE", ServiceTableFile)
-        End If
+        Directory.CreateDirectory(Path.GetDirectoryName(ServiceTableFile))
         SaveSetting("AlraLor", "Main", "CheckForUpdates", "False")
         SaveSetting("AlraLor", "Main", "AutoStartService", "False")
         SaveSetting("AlraLor", "Main", "ConfirmExit", "False")
         File.WriteAllText(ServiceTableFile, "AlraLor" & vbTab & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "AlraLorService.exe") & vbTab & "Manual" & vbTab & "Runs the AlraLor job scheduler" & vbLf)
         Directory.CreateDirectory(Path.Combine(Application.StartupPath, "log"))
+        Directory.CreateDirectory(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "log"))
         File.Delete(JobsFile)
     End Sub
 
@@ -44,6 +40,52 @@ Public Module TestProgram
         AlraLor.Main.SKIPSAVE = True
         AlraLor.Main.fmain.Dispose()
         AlraLor.Main.SKIPSAVE = False
+    End Sub
+
+    ''' <summary>
+    ''' Lets the window handle its events until the condition holds, for at most the given time.
+    ''' </summary>
+    Public Function WaitUntil(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 15) As Boolean
+        Dim deadline As Date = Now.AddSeconds(seconds)
+        Do Until condition()
+            If Now > deadline Then Return False
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Loop
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' The ids of the running processes whose command line ends with the given arguments.
+    ''' </summary>
+    Public Function ProcessesRunning(ByVal ParamArray commandLine As String()) As List(Of Integer)
+        Dim ids As New List(Of Integer)
+        Dim ending As String = String.Join(vbNullChar, commandLine) & vbNullChar
+        For Each entry As String In Directory.GetDirectories("/proc")
+            Dim id As Integer
+            If Integer.TryParse(Path.GetFileName(entry), id) Then
+                Try
+                    If File.ReadAllText(Path.Combine(entry, "cmdline")).EndsWith(ending) Then ids.Add(id)
+                Catch ex As IOException
+                End Try
+            End If
+        Next
+        Return ids
+    End Function
+
+    ''' <summary>
+    ''' Stops the AlraLor service if it runs, and ends the programs it launched in service mode.
+    ''' </summary>
+    Public Sub StopService()
+        Dim service As New System.ServiceProcess.ServiceController("AlraLor")
+        If service.Status = System.ServiceProcess.ServiceControllerStatus.Running Then service.Stop()
+        WaitUntil(Function()
+                      service.Refresh()
+                      Return service.Status = System.ServiceProcess.ServiceControllerStatus.Stopped
+                  End Function)
+        For Each id As Integer In ProcessesRunning("AlraLor.exe", "1")
+            Process.GetProcessById(id).Kill()
+        Next
     End Sub
 
     Public Sub WriteJobs(ByVal ParamArray jobs As AlraLor.Job())
