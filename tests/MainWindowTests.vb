@@ -14,7 +14,7 @@ Public Class MainWindowTests
             Assert.Equal("Active", window.lvJobs.Items(0).SubItems(1).Text)
             Assert.Equal("Job backup", window.lvJobs.Items(0).SubItems(2).Text)
             Assert.Equal("Inactive", window.lvJobs.Items(1).SubItems(1).Text)
-            Assert.Equal("AlraLor, version: " & AlraLor.Main.strVersion, window.Text)
+            Assert.Equal("AlraLor [Off] - Version " & AlraLor.Main.strVersion, window.Text)
         Finally
             TestProgram.CloseMainWindow()
         End Try

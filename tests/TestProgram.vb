@@ -12,6 +12,10 @@ Public Module TestProgram
 
     Public ReadOnly ServiceTableFile As String = Environment.GetEnvironmentVariable("SERVICE_TABLE")
     Public ReadOnly JobsFile As String = Path.Combine(Application.StartupPath, "jobs.xml")
+    ''' <summary>
+    ''' The program's install folder, where the build puts the link ./AlraLor to Mono's runtime.
+    ''' </summary>
+    Public ReadOnly InstallFolder As String = AppDomain.CurrentDomain.BaseDirectory.Replace(Path.DirectorySeparatorChar & "tests" & Path.DirectorySeparatorChar, Path.DirectorySeparatorChar & "003_AlraLor" & Path.DirectorySeparatorChar & "src" & Path.DirectorySeparatorChar)
 
     Public Sub Prepare()
         Directory.CreateDirectory(Path.GetDirectoryName(ServiceTableFile))
@@ -25,14 +29,15 @@ Public Module TestProgram
     End Sub
 
     ''' <summary>
-    ''' Creates the main window as Main does and shows it, which runs Startup.
+    ''' Creates the main window as Main does and shows it, which runs Startup, and waits until it
+    ''' shows the state of the service.
     ''' </summary>
     Public Function StartMainWindow() As AlraLor.frmMain
         AlraLor.Main.Jobs.Clear()
         AlraLor.Main.frm = New AlraLor.frmMain
         AlraLor.Main.fmain = AlraLor.Main.frm
         AlraLor.Main.fmain.Show()
-        Application.DoEvents()
+        WaitUntil(Function() AlraLor.Main.strStatusText.StartsWith("Status: [O"))
         Return AlraLor.Main.fmain
     End Function
 
@@ -40,6 +45,22 @@ Public Module TestProgram
         AlraLor.Main.SKIPSAVE = True
         AlraLor.Main.fmain.Dispose()
         AlraLor.Main.SKIPSAVE = False
+    End Sub
+
+    ''' <summary>
+    ''' Raises a control's event as a click or a key would, through its protected On... method.
+    ''' </summary>
+    Public Sub Raise(ByVal source As Object, ByVal onEvent As String, ByVal e As EventArgs)
+        source.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(source, New Object() {e})
+    End Sub
+
+    ''' <summary>
+    ''' Selects the list row of the named job.
+    ''' </summary>
+    Public Sub SelectJob(ByVal name As String)
+        For Each item As ListViewItem In AlraLor.Main.fmain.lvJobs.Items
+            item.Selected = (item.Text = name)
+        Next
     End Sub
 
     ''' <summary>
@@ -111,8 +132,8 @@ Public Module TestProgram
     End Function
 
     ''' <summary>
-    ''' Runs an action that shows message boxes, answering each with the given result, and returns
-    ''' their texts.
+    ''' Runs an action that shows message boxes or other dialogs, answering each with the given
+    ''' result, and returns the texts of the message boxes.
     ''' </summary>
     Public Function AnswerMessages(ByVal answer As DialogResult, ByVal action As Action) As List(Of String)
         Dim texts As New List(Of String)
@@ -120,8 +141,8 @@ Public Module TestProgram
         AddHandler watcher.Tick, Sub()
                                      For Each f As Form In Application.OpenForms
                                          Dim textField As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                         If textField IsNot Nothing AndAlso f.Visible Then
-                                             texts.Add(CStr(textField.GetValue(f)))
+                                         If f.Modal AndAlso f.Visible Then
+                                             If textField IsNot Nothing Then texts.Add(CStr(textField.GetValue(f)))
                                              f.DialogResult = answer
                                              Exit For
                                          End If

@@ -316,11 +316,9 @@ Module Main
 
         RunCommand(j)
 
-        ' Only jobs still active go back to Active, so run-once jobs keep status 0.
-        If j.Active Then
-            j.Status = 1
-            item.SubItems(1).Text = STATUS(j.Status).Status
-        End If
+        ' Jobs still active go back to Active; inactive ones, run-once jobs among them, to Inactive.
+        j.Status = If(j.Active, 1, 0)
+        item.SubItems(1).Text = STATUS(j.Status).Status
     End Sub
 
     Public Function GetLVI(ByRef j As Job) As ListViewItem
@@ -407,6 +405,8 @@ Module Main
 
         fmain.LoadSettings()
         CheckIfRunning()
+        ' A second instance has disposed its window and ends here.
+        If SKIPSAVE Then Exit Sub
         InitLogFiles()
         ' STATUS must be filled before any job row is shown, since AddToTable and RunJob index
         ' into it.

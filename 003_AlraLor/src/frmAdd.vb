@@ -78,8 +78,8 @@ Public Class frmAdd
             rdoEveryMonth.Checked = True
         ElseIf EditJob.MonthsIsBetween Then
             rdoBetweenMonths.Checked = True
-            cboFromMonth.Text = MONTHS(EditJob.MonthBetweenStart).Name
-            cboToMonth.Text = MONTHS(EditJob.MonthBetweenStop).Name
+            cboFromMonth.Text = MONTHS(EditJob.MonthBetweenStart - 1).Name
+            cboToMonth.Text = MONTHS(EditJob.MonthBetweenStop - 1).Name
         Else
             rdoChooseMonths.Checked = True
             Dim i As Integer
@@ -288,7 +288,8 @@ Public Class frmAdd
             ' it closes.
             Me.Enabled = False
             XML.SaveJobs()
-            Me.Close()
+            ' Disposed as Cancel does it: Mono ignores Close on a disabled form.
+            Me.Dispose()
         End If
     End Sub
 
@@ -316,12 +317,12 @@ Public Class frmAdd
                 '---------------------
                 If start <= stop1 Then
 
-                    If start <= c And stop1 >= c Then
+                    If start <= c + 1 And stop1 >= c + 1 Then
                         j.Months(c) = True
                     End If
 
                 Else
-                    If (start <= c And stop1 <= c) Or (start >= c And stop1 >= c) Then
+                    If (start <= c + 1 And stop1 <= c + 1) Or (start >= c + 1 And stop1 >= c + 1) Then
                         j.Months(c) = True
                     End If
                 End If
@@ -353,12 +354,12 @@ Public Class frmAdd
                 '---------------------
                 If start <= stop1 Then
 
-                    If start <= c And stop1 >= c Then
+                    If start <= c + 1 And stop1 >= c + 1 Then
                         j.Days(c) = True
                     End If
 
                 Else
-                    If (start <= c And stop1 <= c) Or (start >= c And stop1 >= c) Then
+                    If (start <= c + 1 And stop1 <= c + 1) Or (start >= c + 1 And stop1 >= c + 1) Then
                         j.Days(c) = True
                     End If
                 End If
@@ -471,18 +472,17 @@ Public Class frmAdd
     End Sub
 
     ''' <summary>
-    ''' An empty name or command shows a message and returns False, which stops AddJob before any
-    ''' Job is built.
+    ''' An empty name or command, or redirect without an output file, shows a message and returns
+    ''' False, which stops AddJob before any Job is built.
     ''' </summary>
     Private Function CheckValues() As Boolean
         If txtName.Text = "" Then
             MsgBox("You have to give the job a unique name!")
         ElseIf txtCmdLine.Text = "" Then
             MsgBox("You have to have a command to be executed!")
+        ElseIf chkRedirectOutput.Checked = True And txtOutputFile.Text = "" Then
+            MsgBox("You have fill in an output file if you turn Redirect Output on!")
         Else
-            If chkRedirectOutput.Checked = True And txtOutputFile.Text = "" Then
-                MsgBox("You have fill in an output file if you turn Redirect Output on!")
-            End If
             Return True
         End If
 

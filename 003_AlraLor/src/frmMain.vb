@@ -27,14 +27,14 @@ Public Class frmMain
 
     Private Sub MenuOpen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrayIcon.DoubleClick, mnuIconShow.Click
         Me.ShowInTaskbar = True
+        Me.Show()
         Me.WindowState = FormWindowState.Normal
         Shown = True
     End Sub
 
     Private Sub MenuExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuIconExit.Click
-        TrayIcon.Visible = False
-        ' Dispose runs EndProgram first, so if the user answers No the form is not disposed and
-        ' stays open.
+        ' Dispose runs EndProgram first, which hides the tray icon on Yes, so if the user answers No
+        ' the form is not disposed and stays open with its tray icon.
         Me.Dispose()
     End Sub
 
@@ -48,6 +48,9 @@ Public Class frmMain
     End Sub
 
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Mono raises Load again when a change of ShowInTaskbar recreates the window; the program
+        ' starts only once.
+        If TrayIcon.Visible Then Exit Sub
         TrayIcon = New NotifyIcon()
         Shown = True
         With TrayIcon
@@ -151,7 +154,8 @@ Public Class frmMain
             intLastMinute = intThisMinute
             intThisSecond = DateAndTime.Now.Second
             intThisMonth = DateAndTime.Now.Month
-            intThisWeekday = DateAndTime.Now.DayOfWeek
+            ' Monday is 1 and Sunday 7, as CheckDay reads it.
+            intThisWeekday = If(DateAndTime.Now.DayOfWeek = DayOfWeek.Sunday, 7, DateAndTime.Now.DayOfWeek)
             intThisDay = DateAndTime.Now.Day
             intThisHour = DateAndTime.Now.Hour
             If STATUSON Then
@@ -352,7 +356,7 @@ Public Class frmMain
         ExecuteJob()
     End Sub
 
-    Private Sub mnuEditJob_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditJob.Click
+    Private Sub mnuEditJob_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditJob.Click, mnuMainEditJob.Click
         EditJob()
     End Sub
 
