@@ -40,6 +40,8 @@ Public Class frmInstaller
         ' Path.GetDirectoryName is used. For example, "C:\Program Files\App\svc.exe" becomes
         ' C:\Program Files\App\svc.exe.
         PathToService3Exe = objService("PathName").ToString.Replace("""", "")
+        objService = New System.Management.ManagementObject("Win32_Service.Name='AlraLor4'")
+        PathToService4Exe = objService("PathName").ToString.Replace("""", "")
     End Sub
 
     Private vc4folder, vc3folder, vc3settingsfolder, vc4settingsfolder As String
@@ -142,6 +144,15 @@ Public Class frmInstaller
         End Try
 
         progMove.Value = 80
+
+        Try
+            If CheckBox1.Checked Then
+                UninstallAlraLor3()
+            End If
+        Catch ex As Exception
+            EventLog.WriteEntry("Error in UninstallAlraLor3, err: ", ex.ToString)
+            MsgBox("An error occured while trying to uninstall AlraLor 3. Please try to do this manually before pressing OK.", MsgBoxStyle.OkOnly, "Error")
+        End Try
 
         Try
             If chkStartVC4Service.Checked Then

@@ -60,7 +60,8 @@ Module Update
 
         Try
             'This will upload to the URL you have given it and return any data from the page in to the receiveData variable
-            receiveData = webClient.UploadData("https://www.updates.example/checkversion.php", "POST", sendData)
+            ' The address is a setting, so that the check can be pointed at another server.
+            receiveData = webClient.UploadData(GetSetting(Main.APPNAME, Main.SECTION, "UpdateURL", "https://www.updates.example/checkversion.php"), "POST", sendData)
 
             sReceived = System.Text.Encoding.ASCII.GetString(receiveData)
 

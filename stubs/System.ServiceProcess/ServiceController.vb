@@ -77,6 +77,8 @@ Namespace System.ServiceProcess
             If String.Equals(service(2), "Disabled", StringComparison.OrdinalIgnoreCase) Then
                 Throw New InvalidOperationException("Cannot start service " & _name & " on computer '" & _machineName & "'.", New Win32Exception(1058))
             End If
+            ' A lock file that a host ending abruptly left behind would keep mono-service from starting.
+            If ServiceTable.RunningPid(_name) = 0 Then File.Delete(ServiceTable.LockFile(_name))
             Dim host As New ProcessStartInfo("mono-service")
             host.Arguments = "-l:""" & ServiceTable.LockFile(_name) & """ -d:""" & Path.GetDirectoryName(service(1)) & """ """ & service(1) & """"
             host.UseShellExecute = False

@@ -1,0 +1,94 @@
+Imports System.ServiceProcess
+Imports Microsoft.Win32
+
+''' <summary>
+''' Moving from version 3 to version 4 of the service with the install helper.
+''' </summary>
+Public Class InstallHelperTests
+    Implements IDisposable
+
+    Private Const UninstallKey As String = "SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall"
+    Private ReadOnly ProductCode As String = "{" & Guid.NewGuid().ToString().ToUpper() & "}"
+    Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), "alralor-move")
+    Private ReadOnly program As Process
+
+    Public Sub New()
+        TestProgram.Prepare()
+        If Directory.Exists(folder) Then Directory.Delete(folder, True)
+        For Each version As String In {"3", "4"}
+            Directory.CreateDirectory(Path.Combine(folder, version, "settings"))
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "AlraLorService.exe"), Path.Combine(folder, version, "AlraLorService.exe"))
+        Next
+        File.WriteAllText(Path.Combine(folder, "3", "settings", "jobs.xml"), "<jobs/>")
+        File.WriteAllText(Path.Combine(folder, "3", "settings", "settings.xml"), "<settings/>")
+        File.WriteAllText(TestProgram.ServiceTableFile,
+            "AlraLor3" & vbTab & Path.Combine(folder, "3", "AlraLorService.exe") & vbTab & "Auto" & vbTab & "AlraLor 3" & vbLf &
+            "AlraLor4" & vbTab & Path.Combine(folder, "4", "AlraLorService.exe") & vbTab & "Manual" & vbTab & "AlraLor 4" & vbLf)
+        Using product As RegistryKey = Registry.LocalMachine.CreateSubKey(UninstallKey & "\" & ProductCode)
+            product.SetValue("DisplayName", "AlraLor 3")
+            product.SetValue("UninstallString", "MsiExec.exe /X" & ProductCode)
+        End Using
+        Assert.True(UninstallEntryStored())
+        ' The program runs, so the services see it and launch nothing.
+        program = Process.Start(New ProcessStartInfo(Path.Combine(TestProgram.InstallFolder, "AlraLor"), "AlraLor.exe") With {.UseShellExecute = False, .WorkingDirectory = TestProgram.InstallFolder})
+        Dim msiexecFolder As String = AppDomain.CurrentDomain.BaseDirectory.Replace(Path.DirectorySeparatorChar & "tests" & Path.DirectorySeparatorChar, Path.DirectorySeparatorChar & "stubs" & Path.DirectorySeparatorChar & "Msiexec" & Path.DirectorySeparatorChar)
+        Environment.SetEnvironmentVariable("PATH", Path.Combine(msiexecFolder, "path") & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
+        Assert.True(TestProgram.WaitUntil(Function() Process.GetProcessesByName("AlraLor").Length = 1))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each name As String In {"AlraLor3", "AlraLor4"}
+            If IsRunning(name) Then Call New ServiceController(name).Stop()
+        Next
+        program.Kill()
+    End Sub
+
+    ''' <summary>
+    ''' Whether the product's uninstall entry is still stored. Mono keeps registry keys that this
+    ''' process opened in memory, so msiexec's change is read from where Mono stores the key.
+    ''' </summary>
+    Private Function UninstallEntryStored() As Boolean
+        Return Directory.Exists(Path.Combine(Environment.GetEnvironmentVariable("MONO_REGISTRY_PATH"), "LocalMachine", UninstallKey.Replace("\", "/").ToLower(), ProductCode.ToLower()))
+    End Function
+
+    Private Shared Function IsRunning(ByVal name As String) As Boolean
+        Return File.ReadAllText(TestProgram.ServiceTableFile).Contains(name & vbTab) AndAlso New ServiceController(name).Status = ServiceControllerStatus.Running
+    End Function
+
+    <Fact>
+    Public Sub ProceedMovesTheSettingsAndSwitchesTheServices()
+        Dim service3 As New ServiceController("AlraLor3")
+        service3.Start()
+        Assert.True(TestProgram.WaitUntil(Function() IsRunning("AlraLor3")))
+
+        Dim helper As New InstallHelper.frmInstaller
+        helper.Show()
+        Application.DoEvents()
+        Assert.Empty(TestProgram.AnswerMessages(DialogResult.OK, Sub() helper.btnProceed.PerformClick()))
+
+        Assert.True(helper.IsDisposed)
+        Assert.True(TestProgram.WaitUntil(Function() Not IsRunning("AlraLor3")))
+        Assert.Contains("AlraLor3" & vbTab & Path.Combine(folder, "3", "AlraLorService.exe") & vbTab & "Disabled", File.ReadAllText(TestProgram.ServiceTableFile))
+        Assert.Equal({"jobs.xml", "settings.xml"}, Directory.GetFiles(Path.Combine(folder, "4", "settings")).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f).ToArray())
+        Assert.True(TestProgram.WaitUntil(Function() IsRunning("AlraLor4")))
+        Assert.True(TestProgram.WaitUntil(Function() Not UninstallEntryStored()))
+    End Sub
+
+    <Fact>
+    Public Sub WithoutVersion4EachFailingStepSaysSoAndTheOthersRun()
+        File.WriteAllLines(TestProgram.ServiceTableFile, File.ReadAllLines(TestProgram.ServiceTableFile).Take(1))
+        Call New ServiceController("AlraLor3").Start()
+        Assert.True(TestProgram.WaitUntil(Function() IsRunning("AlraLor3")))
+
+        Dim helper As New InstallHelper.frmInstaller
+        Dim loading As List(Of String) = TestProgram.AnswerMessages(DialogResult.OK, Sub() helper.Show())
+        Assert.StartsWith("Unhandled error: ", loading.Single())
+        Dim messages As List(Of String) = TestProgram.AnswerMessages(DialogResult.OK, Sub() helper.btnProceed.PerformClick())
+
+        Assert.Equal({"An error occured while trying to start VC4 service. Please try to do this manually before pressing OK."}, messages)
+        Assert.True(TestProgram.WaitUntil(Function() Not IsRunning("AlraLor3")))
+        Assert.Contains("Disabled", File.ReadAllText(TestProgram.ServiceTableFile))
+        Assert.True(TestProgram.WaitUntil(Function() Not UninstallEntryStored()))
+    End Sub
+
+End Class
