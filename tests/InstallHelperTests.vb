@@ -41,6 +41,7 @@ Public Class InstallHelperTests
             If IsRunning(name) Then Call New ServiceController(name).Stop()
         Next
         program.Kill()
+        program.WaitForExit()
     End Sub
 
     ''' <summary>

@@ -33,12 +33,25 @@ Public Module TestProgram
     ''' shows the state of the service.
     ''' </summary>
     Public Function StartMainWindow() As AlraLor.frmMain
-        AlraLor.Main.Jobs.Clear()
-        AlraLor.Main.frm = New AlraLor.frmMain
-        AlraLor.Main.fmain = AlraLor.Main.frm
+        NewMainWindow()
         AlraLor.Main.fmain.Show()
         WaitUntil(Function() AlraLor.Main.strStatusText.StartsWith("Status: [O"))
         Return AlraLor.Main.fmain
+    End Function
+
+    ''' <summary>
+    ''' A new main window in Main, as the program has when it starts. The one before is disposed
+    ''' without saving, so that no finalizer runs the exit of a window that was never shown.
+    ''' </summary>
+    Public Function NewMainWindow() As AlraLor.frmMain
+        If Not AlraLor.Main.frm.IsDisposed Then
+            AlraLor.Main.fmain = AlraLor.Main.frm
+            CloseMainWindow()
+        End If
+        AlraLor.Main.Jobs.Clear()
+        AlraLor.Main.frm = New AlraLor.frmMain
+        AlraLor.Main.fmain = AlraLor.Main.frm
+        Return AlraLor.Main.frm
     End Function
 
     Public Sub CloseMainWindow()

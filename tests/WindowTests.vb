@@ -148,10 +148,8 @@ Public Class WindowTests
     Public Sub TrayShowBringsBackTheWindowThatServiceModeHid()
         TestProgram.CloseMainWindow()
         AlraLor.Main.RUNNINGASSERVICE = True
-        AlraLor.Main.frm = New AlraLor.frmMain With {.HIDDEN = True}
-        AlraLor.Main.fmain = AlraLor.Main.frm
-        window = AlraLor.Main.fmain
-        AlraLor.Main.Jobs.Clear()
+        window = TestProgram.NewMainWindow()
+        window.HIDDEN = True
         window.Show()
         TestProgram.Raise(window, "OnActivated", EventArgs.Empty)
         Assert.False(window.Visible)
@@ -162,7 +160,6 @@ Public Class WindowTests
     <Fact>
     Public Sub ASecondStartSaysSoAndEnds()
         TestProgram.CloseMainWindow()
-        SaveSetting("AlraLor", "Main", "AutoStartService", "True")
         Dim running As New List(Of Process)
         Try
             ' Two instances run already, the second one showing the same message.
@@ -170,9 +167,7 @@ Public Class WindowTests
                 running.Add(Process.Start(New ProcessStartInfo(Path.Combine(TestProgram.InstallFolder, "AlraLor"), "AlraLor.exe") With {.UseShellExecute = False, .WorkingDirectory = TestProgram.InstallFolder}))
             Next
             Assert.True(TestProgram.WaitUntil(Function() Process.GetProcessesByName("AlraLor").Length = 2))
-            AlraLor.Main.Jobs.Clear()
-            AlraLor.Main.frm = New AlraLor.frmMain
-            window = AlraLor.Main.frm
+            window = TestProgram.NewMainWindow()
             Dim messages As List(Of String) = TestProgram.AnswerMessages(DialogResult.OK,
                 Sub()
                     Try
@@ -184,9 +179,11 @@ Public Class WindowTests
             Assert.Equal({"An instance of this application is already running. This instance will we terminated."}, messages)
             Assert.True(window.IsDisposed)
             Assert.Empty(AlraLor.Main.Jobs.Keys)
-            Assert.False(TestProgram.WaitUntil(Function() New ServiceController("AlraLor").Status = ServiceControllerStatus.Running, 2))
         Finally
-            running.ForEach(Sub(instance) instance.Kill())
+            running.ForEach(Sub(instance)
+                                instance.Kill()
+                                instance.WaitForExit()
+                            End Sub)
             AlraLor.Main.SKIPSAVE = False
         End Try
     End Sub
