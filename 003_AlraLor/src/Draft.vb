@@ -328,8 +328,8 @@ Public Class Wildcard
             Return s = pattern
         End If
 
-        ' Shortcut if pattern length larger than S length
-        If s.Length < pattern.Length Then Return False
+        ' Shortcut if the pattern's characters other than * outnumber those of S
+        If s.Length < pattern.Replace("*", "").Length Then Return False
 
         ' We know that Pattern contains at least one "*" or one "?"
         ' s now a substring from the beginning of which all
@@ -347,8 +347,10 @@ Public Class Wildcard
         StartsWithStar = pattern.StartsWith("*")
         EndsWithStar = pattern.EndsWith("*")
         Dim s1 As String = s
-        For Each substr As String In SubPatterns
-            If Array.IndexOf(SubPatterns, substr) = 0 Then  ' First subpattern
+        For index As Integer = 0 To SubPatterns.Length - 1
+            Dim substr As String = SubPatterns(index)
+            ' A single subpattern after a star is matched as the last one, at the end of s.
+            If index = 0 AndAlso Not (StartsWithStar AndAlso SubPatterns.Length = 1) Then  ' First subpattern
                 If Not StartsWithStar Then   ' No star at the 1st char
                     If substr.Contains("?") Then   ' There is a "?"
                         For i As Integer = 0 To substr.Length - 1
@@ -358,12 +360,8 @@ Public Class Wildcard
                             End If
                         Next
 
-                        ' If pattern and string have equal length, 1 "?"
-                        ' matches to at least 1 char in the string;
-                        ' otherwise, "?" matches only 1 char
-                        Dim start As Integer = _
-                            IIf(substr.Length = s1.Length, substr.Length, _
-                            substr.Length + 1)
+                        ' Each "?" matches exactly 1 char
+                        Dim start As Integer = substr.Length
 
                         s1 = s1.Substring(start)
 
@@ -372,7 +370,7 @@ Public Class Wildcard
                         If Not s.StartsWith(substr) Then
                             Return False
                         Else
-                            s1 = s1.Substring(substr.Length + 1)
+                            s1 = s1.Substring(substr.Length)
                         End If
                     End If
 
@@ -411,30 +409,31 @@ Public Class Wildcard
                     End If
                 End If
 
-            ElseIf Array.IndexOf(SubPatterns, substr) = SubPatterns.Length - 1 Then
+            ElseIf index = SubPatterns.Length - 1 Then
                 ' Last subpattern
                 If Not EndsWithStar Then   ' No star at end of pattern
                     If substr.Contains("?") Then   ' There is a "?"
+                        ' The pieces before may have left less than this one needs.
+                        If s1.Length < substr.Length Then Return False
                         For i As Integer = 0 To substr.Length - 1
                             If substr.Chars(i) <> "?"c AndAlso _
                                 substr.Chars(i) <> s1.Chars(i + s1.Length - substr.Length) Then
                                 Return False
                             End If
                         Next
-                        ' Pattern matching already done because
-                        ' s1.Length >= pattern.Length was certain
+                        ' Pattern matching already done: the last subpattern ends the string
                         Return True
 
                     Else ' No question mark
                         ' With no trailing star, a subpattern without ? must sit at the very end
-                        ' of the whole string s.
-                        Return s.EndsWith(substr)
+                        ' of what is left of s.
+                        Return s1.EndsWith(substr)
                     End If
 
                 Else  ' There is a star at the end of the pattern
                     If substr.Contains("?") Then
                         Dim ok As Boolean
-                        For i As Integer = 0 To s1.Length - substr.Length - 1
+                        For i As Integer = 0 To s1.Length - substr.Length
                             ok = True
                             For j As Integer = 0 To substr.Length - 1
                                 If substr.Chars(j) <> "?"c AndAlso _
@@ -458,7 +457,7 @@ Public Class Wildcard
             Else   ' Intermediate subpattern: there must be a "*" at each side
                 If substr.Contains("?") Then
                     Dim ok As Boolean
-                    For i As Integer = 0 To s1.Length - substr.Length - 1
+                    For i As Integer = 0 To s1.Length - substr.Length
                         ok = True
                         For j As Integer = 0 To substr.Length - 1
                             If substr.Chars(j) <> "?"c AndAlso _
@@ -485,6 +484,7 @@ Public Class Wildcard
             End If
         Next
         ' Reaching here means every subpattern was found in order, or the pattern held only stars.
-        Return True
+        ' Without a star at its end, the pattern must also have used up the whole string.
+        Return EndsWithStar OrElse s1.Length = 0
     End Function
 End Class

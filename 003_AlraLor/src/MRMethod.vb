@@ -155,7 +155,7 @@ Public Class MRMethod : Implements IComparable(Of MRMethod), ICloneable
     ''' <summary>
     ''' Built from ClassName, MethodName and Params on every read, ignoring _MethodDisplayName.
     ''' Example: class "Ns.C", method "Run", param types A and B give "Ns.C.Run(A,B)". With Params
-    ''' Nothing the result stays "Ns.C.Run(".
+    ''' Nothing the result is "Ns.C.Run()".
     ''' </summary>
     Public ReadOnly Property MethodDisplayName() As String
         Get
@@ -178,9 +178,9 @@ Public Class MRMethod : Implements IComparable(Of MRMethod), ICloneable
                     End If
                 Next
 
-                strDisplayName += ")"
-
             End If
+
+            strDisplayName += ")"
 
             Return strDisplayName
 

@@ -323,8 +323,9 @@ Imports System.Text
 
         Dim specialType As String = String.Empty
         ' The original name goes to SpecialTypeName and DataType becomes the element type plus
-        ' "[]". That suffix sets _IsArray before it is stripped below.
-        If IsItASpecialType(_DataType, specialType) = True Then
+        ' "[]". That suffix sets _IsArray before it is stripped below. The type's short form,
+        ' "List`1[System.Int32]", is checked, as FullName gives "List`1[[System.Int32, mscorlib, ...]]".
+        If IsItASpecialType(theType.ToString(), specialType) = True Then
             IsASpecialType = True
             SpecialTypeName = _DataType
             _DataType = specialType
@@ -347,9 +348,8 @@ Imports System.Text
         If _IsEnum Then
 
             Dim enumNames As String() = [Enum].GetNames(theType)
-            ' New String(n) {} holds n + 1 elements, so after the copy the last entry stays
-            ' Nothing. An enum with three names gives four slots.
-            _EnumValueNames = New String(enumNames.Length) {}
+            ' New String(n) {} holds n + 1 elements, so the upper bound is one less than the count.
+            _EnumValueNames = New String(enumNames.Length - 1) {}
             Array.Copy(enumNames, _EnumValueNames, enumNames.Length)
 
         End If
@@ -517,8 +517,10 @@ Imports System.Text
 
 
         Dim objValue As Object
+        Dim index As Integer = -1
 
         For Each objValue In Value
+            index += 1
 
             If Not objValue Is Nothing Then
                 If Not Me.ValidateTypes(objValue.ToString) Then
@@ -527,6 +529,7 @@ Imports System.Text
                     Else
                         ReDim invalidValueIndexes(0)
                     End If
+                    invalidValueIndexes(invalidValueIndexes.Length - 1) = index
 
                     result = False
                 End If

@@ -421,7 +421,7 @@ Public Class RSSFeedItemCollection
     ''' </summary>
     Protected Overrides Sub OnValidate(ByVal value As Object)
         If Not GetType(RSSEventClass).IsAssignableFrom(value.GetType) Then
-            Throw New ArgumentException("value must be of type Int16.", "value")
+            Throw New ArgumentException("value must be of type RSSEventClass.", "value")
         End If
     End Sub
 End Class
@@ -504,7 +504,7 @@ Public Class RSSPropertyComparerCollection
     ''' </summary>
     Protected Overrides Sub OnValidate(ByVal value As Object)
         If Not GetType(RSSPropertyComparer).IsAssignableFrom(value.GetType) Then
-            Throw New ArgumentException("value must be of type Int16.", "value")
+            Throw New ArgumentException("value must be of type RSSPropertyComparer.", "value")
         End If
     End Sub
 End Class
