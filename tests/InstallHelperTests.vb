@@ -39,6 +39,7 @@ Public Class InstallHelperTests
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each name As String In {"AlraLor3", "AlraLor4"}
             If IsRunning(name) Then Call New ServiceController(name).Stop()
+            TestProgram.WaitUntil(Function() Not IsRunning(name))
         Next
         program.Kill()
         program.WaitForExit()

@@ -32,6 +32,18 @@ Public Class frmMain
         Shown = True
     End Sub
 
+    ''' <summary>
+    ''' Closing the window asks before it closes: Mono ends the program when its main window closes,
+    ''' whatever Dispose then does. After a Yes the exit is done, and Dispose has nothing left to ask.
+    ''' </summary>
+    Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
+        If EndProgram(SKIPSAVE) Then
+            SKIPSAVE = True
+        Else
+            e.Cancel = True
+        End If
+    End Sub
+
     Private Sub MenuExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuIconExit.Click
         ' Dispose runs EndProgram first, which hides the tray icon on Yes, so if the user answers No
         ' the form is not disposed and stays open with its tray icon.
