@@ -19,9 +19,7 @@ Public Class JobListTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each form As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If form IsNot window Then form.Dispose()
-        Next
+        TestProgram.CloseOtherWindows()
         TestProgram.CloseMainWindow()
     End Sub
 

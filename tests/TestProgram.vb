@@ -54,6 +54,15 @@ Public Module TestProgram
         Return AlraLor.Main.frm
     End Function
 
+    ''' <summary>
+    ''' Closes the windows that a test opened beside the main window.
+    ''' </summary>
+    Public Sub CloseOtherWindows()
+        For Each form As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If form IsNot AlraLor.Main.fmain Then form.Dispose()
+        Next
+    End Sub
+
     Public Sub CloseMainWindow()
         AlraLor.Main.SKIPSAVE = True
         AlraLor.Main.fmain.Dispose()

@@ -24,9 +24,7 @@ Public Class UpdateTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         StopServer()
-        For Each form As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If form IsNot window Then form.Dispose()
-        Next
+        TestProgram.CloseOtherWindows()
         AlraLor.Main.RUNNINGASSERVICE = False
         If Not window.IsDisposed Then TestProgram.CloseMainWindow()
     End Sub

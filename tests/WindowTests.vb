@@ -16,9 +16,7 @@ Public Class WindowTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each form As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If form IsNot window Then form.Dispose()
-        Next
+        TestProgram.CloseOtherWindows()
         AlraLor.Main.RUNNINGASSERVICE = False
         If Not window.IsDisposed Then TestProgram.CloseMainWindow()
         TestProgram.StopService()

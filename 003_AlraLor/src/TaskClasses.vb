@@ -529,35 +529,25 @@ Public Class TaskClass
         Return New List(Of String)(stringList)
     End Function
 
-    ''' <summary>
-    ''' A new list of copies of each pair, in order.
-    ''' </summary>
     Public Shared Function CloneStringKeyValuePairList(ByVal pairList As List(Of StringKeyValuePair)) As List(Of StringKeyValuePair)
-        Dim lst As New List(Of StringKeyValuePair)
-        For Each pair As StringKeyValuePair In pairList
-            lst.Add(pair.CloneType)
-        Next
-        Return lst
+        Return CloneItems(pairList)
     End Function
 
-    ''' <summary>
-    ''' A new list of copies of each field value, in order.
-    ''' </summary>
     Public Shared Function CloneFieldValueList(ByVal fieldList As List(Of FieldValueClass)) As List(Of FieldValueClass)
-        Dim lst As New List(Of FieldValueClass)
-        For Each field As FieldValueClass In fieldList
-            lst.Add(field.CloneType)
-        Next
-        Return lst
+        Return CloneItems(fieldList)
+    End Function
+
+    Public Shared Function CloneBooleanKeyValuePairList(ByVal pairList As List(Of BooleanKeyValuePair)) As List(Of BooleanKeyValuePair)
+        Return CloneItems(pairList)
     End Function
 
     ''' <summary>
-    ''' A new list of copies of each pair, in order.
+    ''' A new list of copies of each item, in order, made by the item's own Clone.
     ''' </summary>
-    Public Shared Function CloneBooleanKeyValuePairList(ByVal pairList As List(Of BooleanKeyValuePair)) As List(Of BooleanKeyValuePair)
-        Dim lst As New List(Of BooleanKeyValuePair)
-        For Each pair As BooleanKeyValuePair In pairList
-            lst.Add(pair.CloneType)
+    Private Shared Function CloneItems(Of T As ICloneable)(ByVal items As List(Of T)) As List(Of T)
+        Dim lst As New List(Of T)
+        For Each item As T In items
+            lst.Add(CType(item.Clone(), T))
         Next
         Return lst
     End Function
