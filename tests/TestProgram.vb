@@ -13,9 +13,10 @@ Public Module TestProgram
     Public ReadOnly ServiceTableFile As String = Environment.GetEnvironmentVariable("SERVICE_TABLE")
     Public ReadOnly JobsFile As String = Path.Combine(Application.StartupPath, "jobs.xml")
     ''' <summary>
-    ''' The program's install folder, where the build puts the link ./AlraLor to Mono's runtime.
+    ''' The tests' own copy of the program's install folder, with the link ./AlraLor to Mono's
+    ''' runtime.
     ''' </summary>
-    Public ReadOnly InstallFolder As String = AppDomain.CurrentDomain.BaseDirectory.Replace(Path.DirectorySeparatorChar & "tests" & Path.DirectorySeparatorChar, Path.DirectorySeparatorChar & "003_AlraLor" & Path.DirectorySeparatorChar & "src" & Path.DirectorySeparatorChar)
+    Public ReadOnly InstallFolder As String = AppDomain.CurrentDomain.BaseDirectory
 
     Public Sub Prepare()
         Directory.CreateDirectory(Path.GetDirectoryName(ServiceTableFile))
