@@ -21,9 +21,16 @@ Public Class InstallHelperTests
         Next
         File.WriteAllText(Path.Combine(folder, "3", "settings", "jobs.xml"), "<jobs/>")
         File.WriteAllText(Path.Combine(folder, "3", "settings", "settings.xml"), "<settings/>")
-        File.WriteAllText(TestProgram.ServiceTableFile,
+        ' The program's own service stays in the table beside the two versions.
+        File.AppendAllText(TestProgram.ServiceTableFile,
             "AlraLor3" & vbTab & Path.Combine(folder, "3", "AlraLorService.exe") & vbTab & "Auto" & vbTab & "AlraLor 3" & vbLf &
             "AlraLor4" & vbTab & Path.Combine(folder, "4", "AlraLorService.exe") & vbTab & "Manual" & vbTab & "AlraLor 4" & vbLf)
+        ' Only this test's product is installed: entries that earlier runs left are removed.
+        If Directory.Exists(UninstallFolder()) Then
+            For Each entry As String In Directory.GetDirectories(UninstallFolder())
+                Directory.Delete(entry, True)
+            Next
+        End If
         Using product As RegistryKey = Registry.LocalMachine.CreateSubKey(UninstallKey & "\" & ProductCode)
             product.SetValue("DisplayName", "AlraLor 3")
             product.SetValue("UninstallString", "MsiExec.exe /X" & ProductCode)
@@ -41,16 +48,20 @@ Public Class InstallHelperTests
             If IsRunning(name) Then Call New ServiceController(name).Stop()
             TestProgram.WaitUntil(Function() Not IsRunning(name))
         Next
-        program.Kill()
+        If Not program.HasExited Then program.Kill()
         program.WaitForExit()
     End Sub
 
     ''' <summary>
-    ''' Whether the product's uninstall entry is still stored. Mono keeps registry keys that this
-    ''' process opened in memory, so msiexec's change is read from where Mono stores the key.
+    ''' Where Mono stores the Uninstall key. Mono keeps registry keys that this process opened in
+    ''' memory, so what msiexec changes is read from there.
     ''' </summary>
+    Private Shared Function UninstallFolder() As String
+        Return Path.Combine(Environment.GetEnvironmentVariable("MONO_REGISTRY_PATH"), "LocalMachine", UninstallKey.Replace("\", "/").ToLower())
+    End Function
+
     Private Function UninstallEntryStored() As Boolean
-        Return Directory.Exists(Path.Combine(Environment.GetEnvironmentVariable("MONO_REGISTRY_PATH"), "LocalMachine", UninstallKey.Replace("\", "/").ToLower(), ProductCode.ToLower()))
+        Return Directory.Exists(Path.Combine(UninstallFolder(), ProductCode.ToLower()))
     End Function
 
     Private Shared Function IsRunning(ByVal name As String) As Boolean
@@ -61,7 +72,7 @@ Public Class InstallHelperTests
     Public Sub ProceedMovesTheSettingsAndSwitchesTheServices()
         Dim service3 As New ServiceController("AlraLor3")
         service3.Start()
-        Assert.True(TestProgram.WaitUntil(Function() IsRunning("AlraLor3")))
+        Assert.True(TestProgram.WaitUntil(Function() IsRunning("AlraLor3")), "AlraLor3 running")
 
         Dim helper As New InstallHelper.frmInstaller
         helper.Show()
@@ -69,18 +80,18 @@ Public Class InstallHelperTests
         Assert.Empty(TestProgram.AnswerMessages(DialogResult.OK, Sub() helper.btnProceed.PerformClick()))
 
         Assert.True(helper.IsDisposed)
-        Assert.True(TestProgram.WaitUntil(Function() Not IsRunning("AlraLor3")))
+        Assert.True(TestProgram.WaitUntil(Function() Not IsRunning("AlraLor3")), "AlraLor3 stopped")
         Assert.Contains("AlraLor3" & vbTab & Path.Combine(folder, "3", "AlraLorService.exe") & vbTab & "Disabled", File.ReadAllText(TestProgram.ServiceTableFile))
         Assert.Equal({"jobs.xml", "settings.xml"}, Directory.GetFiles(Path.Combine(folder, "4", "settings")).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f).ToArray())
-        Assert.True(TestProgram.WaitUntil(Function() IsRunning("AlraLor4")))
-        Assert.True(TestProgram.WaitUntil(Function() Not UninstallEntryStored()))
+        Assert.True(TestProgram.WaitUntil(Function() IsRunning("AlraLor4")), "AlraLor4 running")
+        Assert.True(TestProgram.WaitUntil(Function() Not UninstallEntryStored()), "uninstall entry removed")
     End Sub
 
     <Fact>
     Public Sub WithoutVersion4EachFailingStepSaysSoAndTheOthersRun()
-        File.WriteAllLines(TestProgram.ServiceTableFile, File.ReadAllLines(TestProgram.ServiceTableFile).Take(1))
+        File.WriteAllLines(TestProgram.ServiceTableFile, File.ReadAllLines(TestProgram.ServiceTableFile).Where(Function(line) Not line.StartsWith("AlraLor4")))
         Call New ServiceController("AlraLor3").Start()
-        Assert.True(TestProgram.WaitUntil(Function() IsRunning("AlraLor3")))
+        Assert.True(TestProgram.WaitUntil(Function() IsRunning("AlraLor3")), "AlraLor3 running")
 
         Dim helper As New InstallHelper.frmInstaller
         Dim loading As List(Of String) = TestProgram.AnswerMessages(DialogResult.OK, Sub() helper.Show())
@@ -88,9 +99,9 @@ Public Class InstallHelperTests
         Dim messages As List(Of String) = TestProgram.AnswerMessages(DialogResult.OK, Sub() helper.btnProceed.PerformClick())
 
         Assert.Equal({"An error occured while trying to start VC4 service. Please try to do this manually before pressing OK."}, messages)
-        Assert.True(TestProgram.WaitUntil(Function() Not IsRunning("AlraLor3")))
+        Assert.True(TestProgram.WaitUntil(Function() Not IsRunning("AlraLor3")), "AlraLor3 stopped")
         Assert.Contains("Disabled", File.ReadAllText(TestProgram.ServiceTableFile))
-        Assert.True(TestProgram.WaitUntil(Function() Not UninstallEntryStored()))
+        Assert.True(TestProgram.WaitUntil(Function() Not UninstallEntryStored()), "uninstall entry removed")
     End Sub
 
 End Class
