@@ -31,7 +31,7 @@ Friend Module ServiceTable
         If Not File.Exists(TablePath()) Then Return Nothing
         For Each line As String In File.ReadAllLines(TablePath())
             Dim fields As String() = line.Split(ControlChars.Tab)
-            If fields.Length >= 3 AndAlso String.Equals(fields(0), name, StringComparison.OrdinalIgnoreCase) Then
+            If IsLineOf(fields, name) Then
                 If fields.Length < 4 Then fields = {fields(0), fields(1), fields(2), ""}
                 Return fields
             End If
@@ -39,11 +39,15 @@ Friend Module ServiceTable
         Return Nothing
     End Function
 
+    Private Function IsLineOf(ByVal fields As String(), ByVal name As String) As Boolean
+        Return fields.Length >= 3 AndAlso String.Equals(fields(0), name, StringComparison.OrdinalIgnoreCase)
+    End Function
+
     Public Sub SetStartMode(ByVal name As String, ByVal mode As String)
         Dim lines As String() = File.ReadAllLines(TablePath())
         For i As Integer = 0 To lines.Length - 1
             Dim fields As String() = lines(i).Split(ControlChars.Tab)
-            If fields.Length >= 3 AndAlso String.Equals(fields(0), name, StringComparison.OrdinalIgnoreCase) Then
+            If IsLineOf(fields, name) Then
                 fields(2) = mode
                 lines(i) = String.Join(ControlChars.Tab, fields)
             End If

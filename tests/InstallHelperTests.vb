@@ -44,10 +44,8 @@ Public Class InstallHelperTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each name As String In {"AlraLor3", "AlraLor4"}
-            If IsRunning(name) Then Call New ServiceController(name).Stop()
-            TestProgram.WaitUntil(Function() Not IsRunning(name))
-        Next
+        TestProgram.StopService("AlraLor3")
+        TestProgram.StopService("AlraLor4")
         If Not program.HasExited Then program.Kill()
         program.WaitForExit()
     End Sub
@@ -64,15 +62,11 @@ Public Class InstallHelperTests
         Return Directory.Exists(Path.Combine(UninstallFolder(), ProductCode.ToLower()))
     End Function
 
-    Private Shared Function IsRunning(ByVal name As String) As Boolean
-        Return File.ReadAllText(TestProgram.ServiceTableFile).Contains(name & vbTab) AndAlso New ServiceController(name).Status = ServiceControllerStatus.Running
-    End Function
-
     <Fact>
     Public Sub ProceedMovesTheSettingsAndSwitchesTheServices()
         Dim service3 As New ServiceController("AlraLor3")
         service3.Start()
-        Assert.True(TestProgram.WaitUntil(Function() IsRunning("AlraLor3")), "AlraLor3 running")
+        Assert.True(TestProgram.WaitUntil(Function() TestProgram.ServiceRunning("AlraLor3")), "AlraLor3 running")
 
         Dim helper As New InstallHelper.frmInstaller
         helper.Show()
@@ -80,10 +74,10 @@ Public Class InstallHelperTests
         Assert.Empty(TestProgram.AnswerMessages(DialogResult.OK, Sub() helper.btnProceed.PerformClick()))
 
         Assert.True(helper.IsDisposed)
-        Assert.True(TestProgram.WaitUntil(Function() Not IsRunning("AlraLor3")), "AlraLor3 stopped")
+        Assert.True(TestProgram.WaitUntil(Function() Not TestProgram.ServiceRunning("AlraLor3")), "AlraLor3 stopped")
         Assert.Contains("AlraLor3" & vbTab & Path.Combine(folder, "3", "AlraLorService.exe") & vbTab & "Disabled", File.ReadAllText(TestProgram.ServiceTableFile))
         Assert.Equal({"jobs.xml", "settings.xml"}, Directory.GetFiles(Path.Combine(folder, "4", "settings")).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f).ToArray())
-        Assert.True(TestProgram.WaitUntil(Function() IsRunning("AlraLor4")), "AlraLor4 running")
+        Assert.True(TestProgram.WaitUntil(Function() TestProgram.ServiceRunning("AlraLor4")), "AlraLor4 running")
         Assert.True(TestProgram.WaitUntil(Function() Not UninstallEntryStored()), "uninstall entry removed")
     End Sub
 
@@ -91,7 +85,7 @@ Public Class InstallHelperTests
     Public Sub WithoutVersion4EachFailingStepSaysSoAndTheOthersRun()
         File.WriteAllLines(TestProgram.ServiceTableFile, File.ReadAllLines(TestProgram.ServiceTableFile).Where(Function(line) Not line.StartsWith("AlraLor4")))
         Call New ServiceController("AlraLor3").Start()
-        Assert.True(TestProgram.WaitUntil(Function() IsRunning("AlraLor3")), "AlraLor3 running")
+        Assert.True(TestProgram.WaitUntil(Function() TestProgram.ServiceRunning("AlraLor3")), "AlraLor3 running")
 
         Dim helper As New InstallHelper.frmInstaller
         Dim loading As List(Of String) = TestProgram.AnswerMessages(DialogResult.OK, Sub() helper.Show())
@@ -99,7 +93,7 @@ Public Class InstallHelperTests
         Dim messages As List(Of String) = TestProgram.AnswerMessages(DialogResult.OK, Sub() helper.btnProceed.PerformClick())
 
         Assert.Equal({"An error occured while trying to start VC4 service. Please try to do this manually before pressing OK."}, messages)
-        Assert.True(TestProgram.WaitUntil(Function() Not IsRunning("AlraLor3")), "AlraLor3 stopped")
+        Assert.True(TestProgram.WaitUntil(Function() Not TestProgram.ServiceRunning("AlraLor3")), "AlraLor3 stopped")
         Assert.Contains("Disabled", File.ReadAllText(TestProgram.ServiceTableFile))
         Assert.True(TestProgram.WaitUntil(Function() Not UninstallEntryStored()), "uninstall entry removed")
     End Sub

@@ -118,15 +118,25 @@ Public Module TestProgram
     End Function
 
     ''' <summary>
+    ''' Whether the named service is in the service table and runs.
+    ''' </summary>
+    Public Function ServiceRunning(ByVal name As String) As Boolean
+        Return File.ReadAllText(ServiceTableFile).Contains(name & vbTab) AndAlso New System.ServiceProcess.ServiceController(name).Status = System.ServiceProcess.ServiceControllerStatus.Running
+    End Function
+
+    ''' <summary>
+    ''' Stops the named service if it runs and waits until it has stopped.
+    ''' </summary>
+    Public Sub StopService(ByVal name As String)
+        If ServiceRunning(name) Then Call New System.ServiceProcess.ServiceController(name).Stop()
+        WaitUntil(Function() Not ServiceRunning(name))
+    End Sub
+
+    ''' <summary>
     ''' Stops the AlraLor service if it runs, and ends the programs it launched in service mode.
     ''' </summary>
     Public Sub StopService()
-        Dim service As New System.ServiceProcess.ServiceController("AlraLor")
-        If service.Status = System.ServiceProcess.ServiceControllerStatus.Running Then service.Stop()
-        WaitUntil(Function()
-                      service.Refresh()
-                      Return service.Status = System.ServiceProcess.ServiceControllerStatus.Stopped
-                  End Function)
+        StopService("AlraLor")
         For Each id As Integer In ProcessesRunning("AlraLor.exe", "1")
             Process.GetProcessById(id).Kill()
         Next

@@ -101,11 +101,7 @@ Public Class WindowTests
 
         Assert.Equal({question}, TestProgram.AnswerMessages(DialogResult.Yes, Sub() window.mnuExit.PerformClick()))
         Assert.True(window.IsDisposed)
-        Dim service As New ServiceController("AlraLor")
-        Assert.True(TestProgram.WaitUntil(Function()
-                                              service.Refresh()
-                                              Return service.Status = ServiceControllerStatus.Stopped
-                                          End Function))
+        Assert.True(TestProgram.WaitUntil(Function() Not TestProgram.ServiceRunning("AlraLor")))
         Assert.Contains("archive", File.ReadAllText(TestProgram.JobsFile))
         Assert.Equal(window.Width.ToString, GetSetting("AlraLor", "Main", "Width"))
     End Sub

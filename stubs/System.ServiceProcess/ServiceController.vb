@@ -54,13 +54,17 @@ Namespace System.ServiceProcess
             Get
                 If Not _status.HasValue Then
                     If ServiceTable.Find(_name) Is Nothing Then
-                        Throw New InvalidOperationException("Service " & _name & " was not found on computer '" & _machineName & "'.")
+                        Throw NotFound()
                     End If
                     _status = If(ServiceTable.RunningPid(_name) <> 0, ServiceControllerStatus.Running, ServiceControllerStatus.Stopped)
                 End If
                 Return _status.Value
             End Get
         End Property
+
+        Private Function NotFound() As InvalidOperationException
+            Return New InvalidOperationException("Service " & _name & " was not found on computer '" & _machineName & "'.")
+        End Function
 
         Public Sub Refresh()
             _status = Nothing
@@ -72,7 +76,7 @@ Namespace System.ServiceProcess
         Public Sub Start()
             Dim service As String() = ServiceTable.Find(_name)
             If service Is Nothing Then
-                Throw New InvalidOperationException("Service " & _name & " was not found on computer '" & _machineName & "'.")
+                Throw NotFound()
             End If
             If String.Equals(service(2), "Disabled", StringComparison.OrdinalIgnoreCase) Then
                 Throw New InvalidOperationException("Cannot start service " & _name & " on computer '" & _machineName & "'.", New Win32Exception(1058))
