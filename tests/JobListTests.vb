@@ -39,6 +39,11 @@ Public Class JobListTests
         Assert.Equal("October", editor.cboFromMonth.Text)
         Assert.Equal("December", editor.cboToMonth.Text)
 
+        editor.txtName.Text = "backup"
+        Assert.Equal({"A job with that name already exists. You have to use a unique name."}, TestProgram.AnswerMessages(DialogResult.OK, Sub() editor.btnAddJob.PerformClick()))
+        Assert.Equal({"backup", "archive", "ranges"}, RowNames())
+        Assert.Equal("ranges", CType(AlraLor.Main.Jobs("ranges"), AlraLor.Job).Name)
+        editor.txtName.Text = "ranges"
         editor.txtDescription.Text = "Autumn"
         editor.btnAddJob.PerformClick()
         Assert.Equal("Autumn", window.lvJobs.Items(2).SubItems(2).Text)

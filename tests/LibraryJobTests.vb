@@ -73,6 +73,9 @@ Public Class LibraryJobTests
         Assert.True(names.IsArray)
         Assert.Equal({"Red", "Green"}, run.Params(2).EnumValueNames)
         Assert.True(run.Params(3).IsByRef)
+        Dim node As MRParam = type.MRMethods.Single(Function(m) m.MethodName = "Link").Params.Single()
+        Assert.Equal("Next", node.ChildParams.Single().ParameterName)
+        Assert.Null(node.ChildParams.Single().ChildParams)
 
         Dim count As MRParam = run.Params(0)
         count.Value = New List(Of Object) From {"1", "x", "3", "y"}
@@ -138,4 +141,10 @@ Public Class Target
     End Sub
     Public Sub [Stop]()
     End Sub
+    Public Sub Link(ByVal first As Node)
+    End Sub
+End Class
+
+Public Class Node
+    Public Property [Next] As Node
 End Class

@@ -49,6 +49,7 @@ Public Class SerializationAndWildcardTests
         Assert.False(Wildcard.Match("a*bc*cd", "abcd"))
         Assert.True(Wildcard.Match("x*a?*", "xzzab"))
         Assert.True(Wildcard.Match("x*a?*b", "xzzacxb"))
+        Assert.False(Wildcard.Match("*x*a?*b??*c", "zzzxa1c", False))
         Assert.True(Wildcard.Match("Doc?", "Doc1"))
         Assert.False(Wildcard.Match("Doc?", "Doc1 - Word"))
         Assert.True(Wildcard.Match("*ab", "abab"))

@@ -101,6 +101,13 @@ Public Class TaskModelTests
         Assert.Same(ordered.Item(1), ordered(ordered.Item(1).Id))
         Assert.Null(ordered("no such id"))
         Assert.Throws(Of NullReferenceException)(Sub() ordered("no such id") = New TaskClass)
+
+        Dim first As New TriggerClass
+        Dim triggers As New Triggers From {first}
+        Assert.Same(first, triggers(first.Id))
+        Dim replacement As New TriggerClass With {.Id = first.Id}
+        triggers(first.Id) = replacement
+        Assert.Same(replacement, triggers.Single())
     End Sub
 
     <Fact>

@@ -8,8 +8,8 @@ Public Class Triggers
     Default Public Property Key(ByVal Id As String) As TriggerClass
         Get 'Gets the value determined by the key.  
             For i As Integer = 0 To Me.Count - 1
-                If Id = Me(i).Id Then
-                    Return Me(i)
+                If Id = Item(i).Id Then
+                    Return Item(i)
                 End If
             Next
             ' An unknown Id returns Nothing rather than throwing.
@@ -17,8 +17,8 @@ Public Class Triggers
         End Get
         Set(ByVal value As TriggerClass)
             For i As Integer = 0 To Me.Count - 1
-                If Id = Me(i).Id Then
-                    Me(i) = value
+                If Id = Item(i).Id Then
+                    Item(i) = value
                     Exit Property
                 End If
             Next
@@ -456,7 +456,7 @@ Public Class Wildcard
 
             Else   ' Intermediate subpattern: there must be a "*" at each side
                 If substr.Contains("?") Then
-                    Dim ok As Boolean
+                    Dim ok As Boolean = False
                     For i As Integer = 0 To s1.Length - substr.Length
                         ok = True
                         For j As Integer = 0 To substr.Length - 1

@@ -37,7 +37,8 @@ Imports System.Text
     Private _IsASpecialType As Boolean
     Private _SpecialTypeName As String
     ''' <summary>
-    ''' Set only by GetChildParams on the children it builds, so it is Nothing on the root.
+    ''' Set only on the children that GetChildParams builds, before their members are expanded,
+    ''' so it is Nothing on the root.
     ''' GetMethod and TypeAlreadyScanned walk up this chain.
     ''' </summary>
     Private _Parent As MRParam
@@ -274,16 +275,18 @@ Imports System.Text
 
     End Sub
 
-    Public Sub New(propInfo As PropertyInfo, _Method As MRMethod)
+    Public Sub New(propInfo As PropertyInfo, _Method As MRMethod, Optional parentParam As MRParam = Nothing)
 
         Me._Method = _Method
+        Me._Parent = parentParam
         Me.InitParam(propInfo.Name, propInfo.PropertyType, ParamT.PublicProperty, False, False)
 
     End Sub
 
-    Public Sub New(field As FieldInfo, _Method As MRMethod)
+    Public Sub New(field As FieldInfo, _Method As MRMethod, Optional parentParam As MRParam = Nothing)
 
         Me._Method = _Method
+        Me._Parent = parentParam
         Me.InitParam(field.Name, field.FieldType, ParamT.PublicField, False, False)
 
     End Sub
@@ -414,8 +417,7 @@ Imports System.Text
 
         'Add properties
         For Each propInfo As PropertyInfo In theType.GetProperties()
-            childParam = New MRParam(propInfo, _Method)
-            childParam._Parent = parentParam
+            childParam = New MRParam(propInfo, _Method, parentParam)
             collectedParams.Add(childParam)
         Next
 
@@ -427,8 +429,7 @@ Imports System.Text
                     Continue For
                 End If
 
-                childParam = New MRParam(fieldInfo, _Method)
-                childParam._Parent = parentParam
+                childParam = New MRParam(fieldInfo, _Method, parentParam)
                 collectedParams.Add(childParam)
             Next
         End If

@@ -264,16 +264,18 @@ Public Class frmAdd
                 ' The existing list view row is rewritten in place, so AddToTable runs only for
                 ' new jobs. SubItems(1) holds the status text and SubItems(2) holds the
                 ' description.
+                ' The edited job is removed under its old name before the new Job object is added.
+                ' A renamed job therefore leaves no entry behind under the previous name; a refused
+                ' name puts the edited job back, and its row is rewritten only once the job is added.
+                Main.Jobs.Remove(EditJob.Name)
+                If Main.AddJobs(j) = False Then
+                    Main.Jobs.Add(EditJob.Name, EditJob)
+                    Exit Sub
+                End If
                 Dim tmplvi As ListViewItem = GetLVI(EditJob)
                 tmplvi.Text = j.Name
                 tmplvi.SubItems(1).Text = STATUS(j.Status).Status
                 tmplvi.SubItems(2).Text = j.Description
-                ' The edited job is removed under its old name before the new Job object is added.
-                ' A renamed job therefore leaves no entry behind under the previous name.
-                Main.Jobs.Remove(EditJob.Name)
-                If Main.AddJobs(j) = False Then
-                    Exit Sub
-                End If
             Else
                 ' The creation time is stamped only on the path that adds a new job.
                 j.DateCreated = Now
