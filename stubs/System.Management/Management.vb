@@ -1,8 +1,13 @@
 ' Stand-in for WMI (System.Management) on machines without it, with only the classes that the
 ' programs ask for: Win32_Service instances are the lines of the service table (ServiceTable.vb),
 ' whose start mode ChangeStartMode and Change write back, and
-' Win32_NetworkAdapterConfiguration lists this machine's network adapters.
+' Win32_NetworkAdapterConfiguration lists this machine's network adapters. As the real ones,
+' ManagementBaseObject is a Component, the collection is IEnumerable and IDisposable and its
+' enumerator IEnumerator and IDisposable: a For Each over a ManagementObjectCollection, compiled
+' against the real assembly, ends with IDisposable.Dispose on its enumerator, with no cast.
+Imports System.Collections
 Imports System.Collections.Generic
+Imports System.ComponentModel
 Imports System.Net.NetworkInformation
 Imports System.Text.RegularExpressions
 
@@ -49,6 +54,8 @@ Namespace System.Management
     End Class
 
     Public Class ManagementBaseObject
+        Inherits Component
+
         Protected ReadOnly Properties As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
 
         Default Public Overridable Property Item(ByVal propertyName As String) As Object
@@ -176,6 +183,8 @@ Namespace System.Management
     End Class
 
     Public Class ManagementObjectCollection
+        Implements IEnumerable, IDisposable
+
         Private ReadOnly _items As List(Of ManagementBaseObject)
 
         Friend Sub New(ByVal items As List(Of ManagementBaseObject))
@@ -186,7 +195,16 @@ Namespace System.Management
             Return New ManagementObjectEnumerator(_items)
         End Function
 
+        Private Function GetObjectEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return GetEnumerator()
+        End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
+
         Public Class ManagementObjectEnumerator
+            Implements IEnumerator, IDisposable
+
             Private ReadOnly _items As List(Of ManagementBaseObject)
             Private _index As Integer = -1
 
@@ -194,7 +212,7 @@ Namespace System.Management
                 _items = items
             End Sub
 
-            Public Function MoveNext() As Boolean
+            Public Function MoveNext() As Boolean Implements IEnumerator.MoveNext
                 _index += 1
                 Return _index < _items.Count
             End Function
@@ -204,6 +222,19 @@ Namespace System.Management
                     Return _items(_index)
                 End Get
             End Property
+
+            Private ReadOnly Property CurrentObject() As Object Implements IEnumerator.Current
+                Get
+                    Return Current
+                End Get
+            End Property
+
+            Public Sub Reset() Implements IEnumerator.Reset
+                _index = -1
+            End Sub
+
+            Public Sub Dispose() Implements IDisposable.Dispose
+            End Sub
         End Class
     End Class
 
