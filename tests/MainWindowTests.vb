@@ -20,4 +20,19 @@ Public Class MainWindowTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub StartsWhileOtherProcessesEnd()
+        TestProgram.WriteJobs(TestProgram.NewJob("backup", True))
+        ' Short-lived processes, as on a busy machine, end while the start checks for another instance.
+        Dim shells As List(Of Process) = Enumerable.Range(0, 8).Select(Function(i) Process.Start("/bin/sh", "-c ""while :; do /bin/true; done""")).ToList()
+        Try
+            Dim window As AlraLor.frmMain = TestProgram.StartMainWindow()
+            Assert.False(window.IsDisposed)
+            Assert.Equal("backup", window.lvJobs.Items(0).Text)
+        Finally
+            shells.ForEach(Sub(shell) shell.Kill())
+            TestProgram.CloseMainWindow()
+        End Try
+    End Sub
+
 End Class

@@ -57,7 +57,9 @@ Public Class AlraLorService
         Dim processName As String = "AlraLor"
         Dim C As Integer = 0
 
-        Dim arrProcessList As Process() = System.Diagnostics.Process.GetProcesses()
+        ' Only the processes of this name: Mono reads a listed process's name when asked, and throws
+        ' for one that has ended since the list was taken.
+        Dim arrProcessList As Process() = System.Diagnostics.Process.GetProcessesByName(processName)
         For Each p As Process In arrProcessList
 
             ' ProcessName has no ".exe" extension, so it is compared with the bare name.

@@ -446,7 +446,9 @@ Module Main
     Private Sub CheckIfRunning()
         Dim ProjName As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
         Dim ProcessCount As Integer = 0
-        Dim p As System.Diagnostics.Process() = System.Diagnostics.Process.GetProcesses
+        ' Only the processes of this name: Mono reads a listed process's name when asked, and throws
+        ' for one that has ended since the list was taken.
+        Dim p As System.Diagnostics.Process() = System.Diagnostics.Process.GetProcessesByName(ProjName)
         For Each np As System.Diagnostics.Process In p
             ' This process counts too, so a second match means another instance is running.
             If np.ProcessName = ProjName Then
