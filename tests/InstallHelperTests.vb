@@ -40,7 +40,7 @@ Public Class InstallHelperTests
         program = Process.Start(New ProcessStartInfo(Path.Combine(TestProgram.InstallFolder, "AlraLor"), "AlraLor.exe") With {.UseShellExecute = False, .WorkingDirectory = TestProgram.InstallFolder})
         Dim msiexecFolder As String = AppDomain.CurrentDomain.BaseDirectory.Replace(Path.DirectorySeparatorChar & "tests" & Path.DirectorySeparatorChar, Path.DirectorySeparatorChar & "stubs" & Path.DirectorySeparatorChar & "Msiexec" & Path.DirectorySeparatorChar)
         Environment.SetEnvironmentVariable("PATH", Path.Combine(msiexecFolder, "path") & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
-        TestProgram.WaitUntil(Function() Process.GetProcessesByName("AlraLor").Length = 1)
+        Assert.True(TestProgram.WaitUntil(Function() Process.GetProcessesByName("AlraLor").Length = 1))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
