@@ -90,16 +90,16 @@ Public Class frmInstaller
         'First, stop vc3 service
         Try
             If chkStopAlraLor3Service.Checked Then
-                Dim vc3ServiceController As ServiceController
-                vc3ServiceController = New ServiceController("AlraLor3", ".")
-                ' Stop is called only on a running service. Stop returns without waiting for the
-                ' Stopped status.
-                If (vc3ServiceController.Status = ServiceControllerStatus.Running) Then
-                    vc3ServiceController.Stop()
-                End If
+                Using vc3ServiceController As New ServiceController("AlraLor3", ".")
+                    ' Stop is called only on a running service. Stop returns without waiting for the
+                    ' Stopped status.
+                    If (vc3ServiceController.Status = ServiceControllerStatus.Running) Then
+                        vc3ServiceController.Stop()
+                    End If
+                End Using
             End If
         Catch ex As Exception
-            EventLog.WriteEntry("Error in StopAlraLor3Service, err: ", ex.ToString)
+            LogError("Error in StopAlraLor3Service, err: ", ex.ToString)
             MsgBox("An error occured while trying to stop the AlraLor 3 service. Please try to do this manually before pressing OK.", MsgBoxStyle.OkOnly, "Error")
         End Try
 
@@ -112,7 +112,7 @@ Public Class frmInstaller
                 DisableVC3Service()
             End If
         Catch ex As Exception
-            EventLog.WriteEntry("Error in DisableAlraLor3Service, err: ", ex.ToString)
+            LogError("Error in DisableAlraLor3Service, err: ", ex.ToString)
             MsgBox("An error occured while trying to disable the AlraLor 3 service. Please try to do this manually before pressing OK.", MsgBoxStyle.OkOnly, "Error")
         End Try
 
@@ -123,7 +123,7 @@ Public Class frmInstaller
                 KillAllClients()
             End If
         Catch ex As Exception
-            EventLog.WriteEntry("Error in KillClient, err: ", ex.ToString)
+            LogError("Error in KillClient, err: ", ex.ToString)
             MsgBox("An error occured while trying to terminate clients. Please try to do this manually before pressing OK.", MsgBoxStyle.OkOnly, "Error")
         End Try
 
@@ -139,7 +139,7 @@ Public Class frmInstaller
                 tmpOk = True
             End If
         Catch ex As Exception
-            EventLog.WriteEntry("Error in CopySettings, err: ", ex.ToString)
+            LogError("Error in CopySettings, err: ", ex.ToString)
             MsgBox("An error occured while trying to copy settings. Please try to do this manually before pressing OK.", MsgBoxStyle.OkOnly, "Error")
         End Try
 
@@ -150,19 +150,18 @@ Public Class frmInstaller
                 UninstallAlraLor3()
             End If
         Catch ex As Exception
-            EventLog.WriteEntry("Error in UninstallAlraLor3, err: ", ex.ToString)
+            LogError("Error in UninstallAlraLor3, err: ", ex.ToString)
             MsgBox("An error occured while trying to uninstall AlraLor 3. Please try to do this manually before pressing OK.", MsgBoxStyle.OkOnly, "Error")
         End Try
 
         Try
             If chkStartVC4Service.Checked Then
-                Dim vc4ServiceController As ServiceController
-                vc4ServiceController = New ServiceController("AlraLor4", ".")
-
-                vc4ServiceController.Start()
+                Using vc4ServiceController As New ServiceController("AlraLor4", ".")
+                    vc4ServiceController.Start()
+                End Using
             End If
         Catch ex As Exception
-            EventLog.WriteEntry("Error in StartVC4Services, err: ", ex.ToString)
+            LogError("Error in StartVC4Services, err: ", ex.ToString)
             MsgBox("An error occured while trying to start VC4 service. Please try to do this manually before pressing OK.", MsgBoxStyle.OkOnly, "Error")
         End Try
 
@@ -226,5 +225,15 @@ Public Class frmInstaller
         ' Disabled keeps the service from being started again, by hand or at boot.
         InParameters("StartMode") = "Disabled"
         outParameters = objService.InvokeMethod("Change", InParameters, Nothing)
+        If CInt(outParameters("ReturnValue")) <> 0 Then
+            Throw New Exception("Change returned " & outParameters("ReturnValue").ToString)
+        End If
+    End Sub
+
+    Private Sub LogError(ByVal source As String, ByVal message As String)
+        Try
+            EventLog.WriteEntry(source, message)
+        Catch
+        End Try
     End Sub
 End Class
