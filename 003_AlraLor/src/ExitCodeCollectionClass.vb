@@ -66,10 +66,11 @@ Public Class ExitCodeCollectionClass
         Next ec
 
         objECC.ExitCodesIndex = New Dictionary(Of Integer, ExitCodeClass)
-        ' The index is filled with separate copies, not the list copies, so in the clone they
-        ' point at different objects. Call Refill on the clone to relink them.
+        ' Index entries point at the matching list copies; an index entry that is not in the list
+        ' gets its own copy.
         For Each ec As ExitCodeClass In Me.ExitCodesIndex.Values
-            objECC.ExitCodesIndex.Add(ec.Code, ec.CloneType)
+            Dim intPos As Integer = Me.ExitCodes.FindIndex(Function(x) x Is ec)
+            objECC.ExitCodesIndex.Add(ec.Code, If(intPos >= 0, objECC.ExitCodes(intPos), ec.CloneType))
         Next ec
 
         Return objECC
