@@ -22,11 +22,12 @@ Public Class JobProcess
         ' uses. 37 ticks give 3700, saved as 3.7.
         ms += 100
 
-        ' The first tick can come before myProcess is set. That error is swallowed.
+        ' Errors reading the process state are swallowed.
         Try
             If Me.myProcess.HasExited Then
                 Me.j.ExecutionTime = FormatMS(Me.ms)
                 Me.HasExited = True
+                Me.myProcess.Dispose()
                 EndTimer()
                 Me.Finalize()
             End If
@@ -46,7 +47,6 @@ Public Class JobProcess
     End Sub
 
     Private Sub RunProcess(ByRef j As Job)
-        StartProcessTimer(100)
 
         Try
 
@@ -66,6 +66,7 @@ Public Class JobProcess
 
             j.DateLastExecution = Now
             Me.myProcess = Process.Start(pinfo)
+            StartProcessTimer(100)
 
             If j.RedirectOutput = True Then
                 ' ReadToEnd blocks until the process closes its output, so the constructor waits
@@ -75,7 +76,7 @@ Public Class JobProcess
                 Log.WriteOutputFile(j, SR.ReadToEnd(), j.AppendToFile)
             End If
 
-            ' Skipped when Start throws. Only two Win32 error codes are shown to the user.
+            ' Skipped when Start throws. Win32 errors are shown to the user.
             j.NoExecutes += 1
 
         Catch ex As System.ComponentModel.Win32Exception
@@ -83,6 +84,8 @@ Public Class JobProcess
                 MsgBox("Error in job: " + j.Name + ". " + ex.Message + ": " + j.CmdLine, MsgBoxStyle.OkOnly, "Error")
             ElseIf ex.NativeErrorCode = ERROR_ACCESS_DENIED Then
                 MsgBox(ex.Message + ". You do not have the right permissions.")
+            Else
+                MsgBox("Error in job: " + j.Name + ". " + ex.Message, MsgBoxStyle.OkOnly, "Error")
             End If
         End Try
 
