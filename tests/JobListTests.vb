@@ -89,6 +89,12 @@ Public Class JobListTests
         Assert.Equal(1, archive.NoExecutes)
         Assert.Equal(0, archive.Status)
         Assert.Equal("Inactive", window.lvJobs.Items(1).SubItems(1).Text)
+
+        ' An output file that cannot be written, here a folder, is reported, and the run still counts.
+        archive.OutputFile = Path.GetTempPath()
+        Dim messages As List(Of String) = TestProgram.AnswerMessages(DialogResult.OK, Sub() window.btnExecuteJob.PerformClick())
+        Assert.StartsWith("Error in job: archive. Access to the path", messages.Single())
+        Assert.Equal(2, archive.NoExecutes)
     End Sub
 
     <Fact>

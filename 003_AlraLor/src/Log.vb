@@ -22,6 +22,7 @@ Module Log
         ' yyyyMMdd. The log folder under the startup path must already exist.
         If Not LOG_EXECUTE_FILE = "log" & strCurrentDate & ".txt" Then
             LOG_EXECUTE_FILE = "log" & strCurrentDate & ".txt"
+            If oWrite IsNot Nothing Then oWrite.Close()
             oWrite = File.AppendText(Application.StartupPath & "\log\" & LOG_EXECUTE_FILE)
         End If
 
@@ -30,12 +31,14 @@ Module Log
     Public Sub WriteOutputFile(ByVal j As Job, ByVal strOutput As String, ByVal bolAppend As Boolean)
         Try
             ' With bolAppend False the output file is overwritten.
-            Dim outp As New System.IO.StreamWriter(j.OutputFile, bolAppend)
-            outp.WriteLine(strOutput)
-            outp.Close()
+            Using outp As New System.IO.StreamWriter(j.OutputFile, bolAppend)
+                outp.WriteLine(strOutput)
+            End Using
         Catch ex As System.IO.DirectoryNotFoundException
             MsgBox("Error in job: " & j.Name & ". " & ex.Message, MsgBoxStyle.OKOnly, "Error")
         Catch ex As System.IO.IOException
+            MsgBox("Error in job: " & j.Name & ". " & ex.Message, MsgBoxStyle.OKOnly, "Error")
+        Catch ex As System.UnauthorizedAccessException
             MsgBox("Error in job: " & j.Name & ". " & ex.Message, MsgBoxStyle.OKOnly, "Error")
         End Try
     End Sub
