@@ -85,7 +85,12 @@ Public Class MRAssembly
             sr = New StreamReader(assemblyPath)
 
             Dim filebytes As Byte() = New Byte(CInt(sr.BaseStream.Length) - 1) {}
-            sr.BaseStream.Read(filebytes, 0, CInt(sr.BaseStream.Length))
+            Dim total As Integer = 0
+            Do While total < filebytes.Length
+                Dim n As Integer = sr.BaseStream.Read(filebytes, total, filebytes.Length - total)
+                If n = 0 Then Exit Do
+                total += n
+            Loop
             Return filebytes
         Catch ex As Exception
             Dim s As String = String.Format("Error reading assembly as BLOB. {0}", ex.Message)
