@@ -294,7 +294,7 @@ Public Class MRMethod : Implements IComparable(Of MRMethod), ICloneable
         Me._AssemblyPath = mrMethod.AssemblyPath
         Me._ClassName = mrMethod.ClassName
         Me._MethodName = mrMethod.MethodName
-        Me._MethodDisplayName = mrMethod.MethodDisplayName
+        Me._MethodDisplayName = mrMethod._MethodDisplayName
         Me._ReturnType = mrMethod.ReturnType
         Me._WebMethod = mrMethod.WebMethod
         Me._WebServiceURI = mrMethod.WebServiceURI
@@ -362,12 +362,14 @@ Public Class MRMethod : Implements IComparable(Of MRMethod), ICloneable
 
         'Clone the params
         myMRParams = New List(Of MRParam)
-        ' At this point myMRMethod.Params is still the original's list. If Params is Nothing, For
-        ' Each throws.
-        For Each tParam As MRParam In myMRMethod.Params
-            myMRParams.Add(tParam.CloneType)
-        Next
-        myMRMethod.Params = myMRParams
+        ' At this point myMRMethod.Params is still the original's list. If Params is Nothing, the
+        ' copy keeps Nothing.
+        If myMRMethod.Params IsNot Nothing Then
+            For Each tParam As MRParam In myMRMethod.Params
+                myMRParams.Add(tParam.CloneType)
+            Next
+            myMRMethod.Params = myMRParams
+        End If
 
 
         Return myMRMethod
