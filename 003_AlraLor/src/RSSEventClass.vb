@@ -316,14 +316,16 @@ Public Class RSSEventClass
     ''' </summary>
     Public Function LoadLinkedPage() As String
         Dim req As WebRequest = WebRequest.Create(m_link)
-        Dim resp As WebResponse = req.GetResponse()
-        Dim stream As Stream = resp.GetResponseStream()
-        ' The body is always decoded as UTF-8, whatever charset the response declares.
-        Dim encode As Text.Encoding = System.Text.Encoding.GetEncoding("utf-8")
-        Dim reader As New StreamReader(stream, encode)
-        Dim Response As String
-        Response = reader.ReadToEnd()
-        Return Response
+        Using resp As WebResponse = req.GetResponse()
+            Dim stream As Stream = resp.GetResponseStream()
+            ' The body is always decoded as UTF-8, whatever charset the response declares.
+            Dim encode As Text.Encoding = System.Text.Encoding.GetEncoding("utf-8")
+            Using reader As New StreamReader(stream, encode)
+                Dim Response As String
+                Response = reader.ReadToEnd()
+                Return Response
+            End Using
+        End Using
     End Function
     ''' <summary>
     ''' Only Title, Description and PubDate are printed. The date sits on the line after its label,
