@@ -541,6 +541,7 @@ Public Class Documentation
 End Class
 
 'Parameter docs
+<Serializable()> _
 Public Class ParameterDocumentation
     Public PType As String
     Public Name As String
