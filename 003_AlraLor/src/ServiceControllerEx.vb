@@ -14,12 +14,16 @@ Public Class ServiceControllerEx
             Dim strService As String = "Win32_Service.Name='" & Me.ServiceName & "'"
             objServicePath = New ManagementPath(strService)
             objService = New ManagementObject(objServicePath)
-            ' A missing description and an empty description both give an empty string.
-            If Not objService("Description") Is Nothing AndAlso objService("Description").ToString <> "" Then
-                Return objService("Description").ToString
-            Else
-                Return ""
-            End If
+            Try
+                ' A missing description and an empty description both give an empty string.
+                If Not objService("Description") Is Nothing AndAlso objService("Description").ToString <> "" Then
+                    Return objService("Description").ToString
+                Else
+                    Return ""
+                End If
+            Finally
+                objService.Dispose()
+            End Try
         End Get
     End Property
 
@@ -35,7 +39,11 @@ Public Class ServiceControllerEx
                 objServicePath = New ManagementPath(strService)
                 objService = New ManagementObject(objServicePath)
                 ' Win32_Service reports modes such as Auto, Manual or Disabled.
-                Return objService("StartMode").ToString
+                Try
+                    Return objService("StartMode").ToString
+                Finally
+                    objService.Dispose()
+                End Try
             End If
 
         End Get
@@ -51,8 +59,12 @@ Public Class ServiceControllerEx
                 objService = New ManagementObject(objServicePath)
 
                 Dim objArgs(0) As Object
-                ' ChangeStartMode takes the mode name as its only argument, passed here as given.
-                objArgs(0) = Value
+                ' ChangeStartMode takes the mode name as its only argument; the short Auto name reported by StartMode is passed as Automatic.
+                If String.Equals(Value, "Auto", StringComparison.OrdinalIgnoreCase) Then
+                    objArgs(0) = "Automatic"
+                Else
+                    objArgs(0) = Value
+                End If
                 objService.InvokeMethod("ChangeStartMode", objArgs)
 
             End If
