@@ -175,7 +175,7 @@ Public Shared Sub RenameValue(ByVal keyPath As String, ByVal valueName As String
 
         ' Copying the kind keeps a DWord a DWord. The old value is deleted only after this write
         ' succeeds.
-        subKey.SetValue(newName, subKey.GetValue(valueName), subKey.GetValueKind(valueName))
+        subKey.SetValue(newName, subKey.GetValue(valueName, Nothing, RegistryValueOptions.DoNotExpandEnvironmentNames), subKey.GetValueKind(valueName))
         subKey.DeleteValue(valueName)
     End Using
 End Sub
@@ -299,7 +299,7 @@ End Function
 Private Shared Sub CopyKey(ByVal fromKey As RegistryKey, ByVal toKey As RegistryKey)
     Dim fromKeyName As String
     For Each fromKeyName In fromKey.GetValueNames
-        toKey.SetValue(fromKeyName, fromKey.GetValue(fromKeyName), fromKey.GetValueKind(fromKeyName))
+        toKey.SetValue(fromKeyName, fromKey.GetValue(fromKeyName, Nothing, RegistryValueOptions.DoNotExpandEnvironmentNames), fromKey.GetValueKind(fromKeyName))
     Next
 
     Dim subKeyName As String
