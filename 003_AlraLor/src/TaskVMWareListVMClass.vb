@@ -7,11 +7,13 @@ Public Class TaskVMWareListVMClass
 #Region "Standard cloning functions"
 
     ''' <summary>
-    ''' Shallow copy: the clone shares the StatusFilter list, so adding to or removing from one
-    ''' changes both.
+    ''' Copy: the clone gets its own StatusFilter list, so adding to or removing from one
+    ''' does not change the other.
     ''' </summary>
     Public Function Clone() As Object Implements System.ICloneable.Clone
-        Return MemberwiseClone()
+        Dim copy As TaskVMWareListVMClass = DirectCast(MemberwiseClone(), TaskVMWareListVMClass)
+        If StatusFilter IsNot Nothing Then copy.StatusFilter = New List(Of VMWareStatusT)(StatusFilter)
+        Return copy
     End Function
 
     Public Shadows Function CloneType() As TaskVMWareListVMClass
