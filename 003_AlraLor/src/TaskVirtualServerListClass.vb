@@ -18,7 +18,9 @@ Public Class TaskVirtualServerListClass
     End Property
 
     Function Clone() As Object Implements System.ICloneable.Clone
-        Return Me.MemberwiseClone()
+        Dim objClone As TaskVirtualServerListClass = CType(Me.MemberwiseClone(), TaskVirtualServerListClass)
+        If lstStatusFilter IsNot Nothing Then objClone.lstStatusFilter = New List(Of VirtualServerStatusT)(lstStatusFilter)
+        Return objClone
     End Function
 
     Function CloneType() As TaskVirtualServerListClass
