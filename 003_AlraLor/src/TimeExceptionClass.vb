@@ -388,35 +388,42 @@ Public Class TimeExceptionClass
 
         tec.DayBetweenStart = DayBetweenStart
         tec.DayBetweenStop = DayBetweenStop
-        tec.Days = Days
+        tec.Days = CopyArray(Days)
         tec.DaysIsBetween = DaysIsBetween
         tec.DayType = DayType
 
         tec.HourBetweenStart = HourBetweenStart
         tec.HourBetweenStop = HourBetweenStop
-        tec.Hours = Hours
+        tec.Hours = CopyArray(Hours)
         tec.HoursIsBetween = HoursIsBetween
 
         tec.MinuteBetweenStart = MinuteBetweenStart
         tec.MinuteBetweenStop = MinuteBetweenStop
-        tec.Minutes = Minutes
+        tec.Minutes = CopyArray(Minutes)
         tec.MinutesIsBetween = MinutesIsBetween
 
         tec.MonthBetweenStart = MonthBetweenStart
         tec.MonthBetweenStop = MonthBetweenStop
-        tec.Months = Months
+        tec.Months = CopyArray(Months)
         tec.MonthsIsBetween = MonthsIsBetween
 
         tec.SecondBetweenStart = SecondBetweenStart
         tec.SecondBetweenStop = SecondBetweenStop
-        tec.Seconds = Seconds
+        tec.Seconds = CopyArray(Seconds)
         tec.SecondsIsBetween = SecondsIsBetween
 
         tec.YearBetweenStart = YearBetweenStart
         tec.YearBetweenStop = YearBetweenStop
         tec.YearIsBetween = YearIsBetween
-        tec.Years = Years
+        tec.Years = CopyArray(Years)
         Return tec
+    End Function
+
+    Private Shared Function CopyArray(Of T)(ByVal source As T()) As T()
+        If source Is Nothing Then
+            Return Nothing
+        End If
+        Return CType(source.Clone(), T())
     End Function
 #End Region
 
