@@ -56,7 +56,7 @@ Module Update
         'This holds the data as an array.
         'It needs to be in this format: MyVar1=SomeValue
         'If you need more variables then each subsequent one should be seperated by the & symbol like this: MyVar1=SomeValue&MyVar2=SomeOtherValue
-        sendData = System.Text.Encoding.ASCII.GetBytes("version=" & Main.strVersion & "&os=" & GetOSVersion() & "&macs=" & GetMacAddresses())
+        sendData = System.Text.Encoding.ASCII.GetBytes("version=" & EncodeValue(Main.strVersion) & "&os=" & EncodeValue(GetOSVersion()) & "&macs=" & EncodeValue(GetMacAddresses()))
 
         Try
             'This will upload to the URL you have given it and return any data from the page in to the receiveData variable
@@ -67,6 +67,7 @@ Module Update
 
         Catch ex As System.Exception
         End Try
+        webClient.Dispose()
 
         ' receiveData stays Nothing when the upload throws, because the Catch discards every
         ' exception.
@@ -75,6 +76,13 @@ Module Update
         Else
             PostData = "ERROR" & "|"
         End If
+    End Function
+
+    Private Function EncodeValue(ByVal strValue As String) As String
+        If strValue Is Nothing Then
+            Return ""
+        End If
+        Return Uri.EscapeDataString(strValue)
     End Function
 
     Private Function GetOSVersion() As String
