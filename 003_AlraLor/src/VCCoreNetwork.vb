@@ -235,7 +235,42 @@ Public Class TaskJobReportClass
     End Property
 
     Public Function Clone() As Object Implements System.ICloneable.Clone
-        Return Me.MemberwiseClone
+        Dim typCloned As TaskJobReportClass = DirectCast(Me.MemberwiseClone, TaskJobReportClass)
+        If lstSpecificJobs IsNot Nothing Then typCloned.lstSpecificJobs = New List(Of String)(lstSpecificJobs)
+        If lstJobColumns IsNot Nothing Then typCloned.lstJobColumns = New List(Of String)(lstJobColumns)
+        If lstTaskColumns IsNot Nothing Then typCloned.lstTaskColumns = New List(Of String)(lstTaskColumns)
+        If typJobReportStyle IsNot Nothing Then typCloned.typJobReportStyle = CopyStyle(typJobReportStyle)
+        Return typCloned
+    End Function
+
+    Private Shared Function CopyStyle(ByVal src As JobReportStyle) As JobReportStyle
+        Dim s As New JobReportStyle
+        s.JobClassHeaderFont = CopyFont(src.JobClassHeaderFont)
+        s.JobClassAltHeaderFont = CopyFont(src.JobClassAltHeaderFont)
+        s.JobClassValueFont = CopyFont(src.JobClassValueFont)
+        s.JobClassAltValueFont = CopyFont(src.JobClassAltValueFont)
+        s.TaskClassHeaderFont = CopyFont(src.TaskClassHeaderFont)
+        s.TaskClassValueFont = CopyFont(src.TaskClassValueFont)
+        s.TaskClassAltValueFont = CopyFont(src.TaskClassAltValueFont)
+        s.ReportHeaderFont = CopyFont(src.ReportHeaderFont)
+        s.ReportFooterFont = CopyFont(src.ReportFooterFont)
+        s.CellSpacing = src.CellSpacing
+        s.CellPadding = src.CellPadding
+        s.JobGroupBackgroundColor = src.JobGroupBackgroundColor
+        s.JobGroupAltBackgroundColor = src.JobGroupAltBackgroundColor
+        s.TaskGroupBackgroundColor = src.TaskGroupBackgroundColor
+        s.TaskGroupAltBackgroundColor = src.TaskGroupAltBackgroundColor
+        s.JobGroupBorderWidth = src.JobGroupBorderWidth
+        s.JobGroupBorderColor = src.JobGroupBorderColor
+        Return s
+    End Function
+
+    Private Shared Function CopyFont(ByVal src As FontDescriptor) As FontDescriptor
+        If src Is Nothing Then Return Nothing
+        Dim f As New FontDescriptor(If(src.VCFont Is Nothing, Nothing, New VCFont(src.VCFont.Name, src.VCFont.Size, src.VCFont.Style)))
+        f.ForegroundColor = src.ForegroundColor
+        f.BackgroundColor = src.BackgroundColor
+        Return f
     End Function
 
     ''' <summary>
