@@ -42,7 +42,9 @@ Public Class WindowDescriptor
     End Function
 
     Public Overrides Function Equals(ByVal obj As Object) As Boolean
-        Return GetHashCode() = obj.GetHashCode()
+        Dim other As WindowDescriptor = TryCast(obj, WindowDescriptor)
+        If other Is Nothing Then Return False
+        Return _UseWildcards = other._UseWildcards AndAlso _CaseSensitive = other._CaseSensitive AndAlso String.Equals(_TitlePattern, other._TitlePattern)
     End Function
 
 End Class
