@@ -15,6 +15,10 @@ Public Class MainWindowTests
             Assert.Equal("Job backup", window.lvJobs.Items(0).SubItems(2).Text)
             Assert.Equal("Inactive", window.lvJobs.Items(1).SubItems(1).Text)
             Assert.Equal("AlraLor [Off] - Version " & AlraLor.Main.strVersion, window.Text)
+            ' The columns fill the list also where their rounded shares fall short: 91 + 91 + 274 of 457.
+            window.Width = 493
+            Assert.Equal(457, window.lvJobs.Width)
+            Assert.Equal(457, window.lvJobs.Columns.Cast(Of ColumnHeader)().Sum(Function(column) column.Width))
         Finally
             TestProgram.CloseMainWindow()
         End Try

@@ -248,7 +248,7 @@ Public Class frmMain
                 If tot > lvJobs.Width Then
                     lvJobs.Columns(2).Width += (lvJobs.Width - tot)
                 Else
-                    lvJobs.Columns(2).Width += (tot - lvJobs.Width)
+                    lvJobs.Columns(2).Width += (lvJobs.Width - tot)
                 End If
             End If
 
