@@ -18,11 +18,13 @@ Public Class TaskHyperVVMListClass
     End Property
 
     ''' <summary>
-    ''' MemberwiseClone leaves StatusFilter shared. The clone and the source use one list, so
-    ''' adding a status to either adds it to both.
+    ''' The clone gets its own StatusFilter list, so adding a status to either leaves the other
+    ''' as it was.
     ''' </summary>
     Public Function Clone() As Object Implements ICloneable.Clone
-        Return MemberwiseClone()
+        Dim objClone As TaskHyperVVMListClass = DirectCast(MemberwiseClone(), TaskHyperVVMListClass)
+        If lstStatusFilter IsNot Nothing Then objClone.lstStatusFilter = New List(Of HyperVStatusT)(lstStatusFilter)
+        Return objClone
     End Function
 
     Public Function CloneType() As TaskHyperVVMListClass
