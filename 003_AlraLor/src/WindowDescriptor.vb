@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Title match settings for finding a top-level window; WindowsLocatorWithMemory keys its cache on
-''' this object's hash.
+''' a copy of this object.
 ''' </summary>
 <Serializable()> _
 Public Class WindowDescriptor

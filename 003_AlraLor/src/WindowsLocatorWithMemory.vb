@@ -1,5 +1,6 @@
 ''' <summary>
-''' Caches the first handle found per descriptor hash, so later lookups skip enumeration.
+''' Caches the first handle found per descriptor, so later lookups skip enumeration. A copy of the
+''' descriptor is the key, so descriptors whose hashes meet still find their own window.
 ''' </summary>
 Public Class WindowsLocatorWithMemory
     Public Sub New()
@@ -9,16 +10,16 @@ Public Class WindowsLocatorWithMemory
     Private _HashTable As Hashtable
 
     Public Function FindWindow(ByVal descriptor As AlraLor.WindowDescriptor) As IntPtr
-        Dim code As Integer = descriptor.GetHashCode
+        Dim key As Object = descriptor.Clone
 
-        If _HashTable.Contains(code) Then
-            Return _HashTable(code)
+        If _HashTable.Contains(key) Then
+            Return _HashTable(key)
         Else
             Dim wl As New AlraLor.WindowsLocator(descriptor)
             Dim previousHandle As IntPtr = wl.FindFirst
             ' Misses are not cached, so a window not found yet is searched for again next time.
             If previousHandle <> IntPtr.Zero Then
-                _HashTable(code) = previousHandle
+                _HashTable(key) = previousHandle
             End If
             Return (previousHandle)
         End If
