@@ -66,7 +66,6 @@ Imports System.Reflection
                 'Validate the method	
                 If Me.CheckForValidMethod(m.GetParameters()) Then
                     'Add the method	
-                    Dim method As New MRMethod(m, Me)
                     Me.MRMethods.Add(New MRMethod(m, Me))
                 End If
             End If
