@@ -306,7 +306,7 @@ Module Main
         If j.RunOnce Then
             'If runonce in cron equals yes then delete the job
             j.Active = False
-            j.Status = 0
+            j.Status = STATUSID.Inactive
             item.SubItems(1).Text = STATUS(j.Status).Status
         End If
 
@@ -317,7 +317,7 @@ Module Main
         RunCommand(j)
 
         ' Jobs still active go back to Active; inactive ones, run-once jobs among them, to Inactive.
-        j.Status = If(j.Active, 1, 0)
+        j.Status = If(j.Active, STATUSID.Waiting, STATUSID.Inactive)
         item.SubItems(1).Text = STATUS(j.Status).Status
     End Sub
 
