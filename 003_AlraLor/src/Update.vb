@@ -92,7 +92,7 @@ Module Update
                 Return "Win 3.1"
             Case 1
                 ' On the Win32Windows platform the minor version tells 95, 98 and ME apart.
-                Select Case CInt(Environment.OSVersion.Version.Minor)
+                Select Case Environment.OSVersion.Version.Minor
                     Case 0
                         Return "Win95"
                     Case 10
@@ -103,7 +103,7 @@ Module Update
                         Return "Unknown"
                 End Select
             Case 2
-                Select Case CInt(Environment.OSVersion.Version.Major)
+                Select Case Environment.OSVersion.Version.Major
                     Case 3
                         Return "NT 3.51"
                     Case 4
@@ -111,7 +111,7 @@ Module Update
                     Case 5
                         ' Unlisted NT 5.x minors, and platforms above 3, return Nothing, which is
                         ' sent as an empty os value.
-                        Select Case CInt(Environment.OSVersion.Version.Minor)
+                        Select Case Environment.OSVersion.Version.Minor
                             Case 0
                                 Return "Win2000"
                             Case 1
