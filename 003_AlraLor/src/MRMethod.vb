@@ -316,8 +316,8 @@ Public Class MRMethod : Implements IComparable(Of MRMethod), ICloneable
     ''' </summary>
     Public Function GetSavedMethodName() As String
         If Not String.IsNullOrEmpty(_MethodDisplayName) Then
-            Dim int As Integer = _MethodDisplayName.IndexOf("(")
-            Return _MethodDisplayName.Substring(int + 1, _MethodDisplayName.LastIndexOf(" parameters )") - int)
+            Dim intBracket As Integer = _MethodDisplayName.IndexOf("(")
+            Return _MethodDisplayName.Substring(intBracket + 1, _MethodDisplayName.LastIndexOf(" parameters )") - intBracket)
         End If
         Return String.Empty
     End Function
@@ -325,8 +325,8 @@ Public Class MRMethod : Implements IComparable(Of MRMethod), ICloneable
     ''' <summary>
     ''' Suffix format matching the constructor. Example: 3 gives "( 3 parameters )".
     ''' </summary>
-    Public Shared Function GetMethodDisplayName(int As Integer) As String
-        Return "( " & int & " parameters )"
+    Public Shared Function GetMethodDisplayName(intParameters As Integer) As String
+        Return "( " & intParameters & " parameters )"
     End Function
 
 #End Region
