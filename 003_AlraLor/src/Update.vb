@@ -10,8 +10,8 @@ Module Update
 
     Sub CheckForUpdate(Optional ByVal RunMinimized As Boolean = True)
         'Check if a new version exists
-        Dim wc As New frmUpdate
-        Main.myfrmupdate = wc
+        Dim frmNew As New frmUpdate
+        Main.myfrmupdate = frmNew
         Dim strData As String
         Dim strArray As String()
 
