@@ -50,6 +50,8 @@ Public Module TestProgram
             CloseMainWindow()
         End If
         AlraLor.Main.Jobs.Clear()
+        ' A started program has not yet seen the service on, whatever an earlier test left.
+        AlraLor.Main.STATUSON = False
         AlraLor.Main.frm = New AlraLor.frmMain
         AlraLor.Main.fmain = AlraLor.Main.frm
         Return AlraLor.Main.frm
