@@ -244,12 +244,8 @@ Public Class frmMain
 
                 Dim tot As Integer = CInt(wName * lvJobs.Width) + CInt(wStatus * lvJobs.Width) + CInt(wDescription * lvJobs.Width)
                 ' When rounding overshoots, as in 459 against 458, the excess is taken from
-                ' Description, giving 274.
-                If tot > lvJobs.Width Then
-                    lvJobs.Columns(2).Width += (lvJobs.Width - tot)
-                Else
-                    lvJobs.Columns(2).Width += (lvJobs.Width - tot)
-                End If
+                ' Description, giving 274; when it falls short, Description gets the rest.
+                lvJobs.Columns(2).Width += (lvJobs.Width - tot)
             End If
 
         End If
