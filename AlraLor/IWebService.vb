@@ -6,7 +6,7 @@ Public Interface IWebService
     <OperationContract(), WebGet(UriTemplate:="docs", BodyStyle:=WebMessageBodyStyle.Wrapped)> _
 Function Docs() As String
 
-    <OperationContract(), WebGet(UriTemplate:="logon?username={username}&password={password}", BodyStyle:=WebMessageBodyStyle.Wrapped)> _
+    <OperationContract(), WebInvoke(Method:="POST", UriTemplate:="logon?username={username}", BodyStyle:=WebMessageBodyStyle.Wrapped)> _
    Function Logon(ByVal username As String, Optional ByVal password As String = "") As LogonResult
 
     <OperationContract(), WebGet(UriTemplate:="logoff?token={token}", BodyStyle:=WebMessageBodyStyle.Wrapped)> _
