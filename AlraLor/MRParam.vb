@@ -560,7 +560,8 @@ Imports System.Text
         End If
 
 
-        If Not Me.ValidateTypes(Value.Item(0).ToString) Then
+        ' A missing value is not checked, as in the list form above.
+        If Not Value.Item(0) Is Nothing AndAlso Not Me.ValidateTypes(Value.Item(0).ToString) Then
             result = False
         End If
 
@@ -578,6 +579,9 @@ Imports System.Text
         Dim result As Boolean = False
         Dim t As System.Type
         Dim objValue As Object
+
+        ' ChangeType cannot turn text into an enum, so an enum value must be one of its names.
+        If _IsEnum Then Return Array.IndexOf(_EnumValueNames, valueText) >= 0
 
         Try
 
@@ -650,7 +654,8 @@ Imports System.Text
 
             Dim sBuilder As New StringBuilder
             For Each obj As Object In lstValues
-                sBuilder.Append(obj.ToString)
+                ' A missing value adds nothing between its commas.
+                sBuilder.Append(obj)
                 sBuilder.Append(",")
             Next
 

@@ -84,6 +84,16 @@ Public Class LibraryJobTests
         Assert.Equal({1, 3}, invalid)
         count.Value = New List(Of Object) From {"7"}
         Assert.True(count.Validate())
+        ' A missing first value is left unchecked, as in the list form.
+        count.Value = New List(Of Object) From {Nothing}
+        Assert.True(count.Validate())
+        Dim shade As MRParam = run.Params(2)
+        shade.Value = New List(Of Object) From {"Green"}
+        Assert.True(shade.Validate())
+        shade.Value = New List(Of Object) From {"Blue"}
+        Assert.False(shade.Validate())
+        names.Value = New List(Of Object) From {"1", Nothing, "3"}
+        Assert.Equal("1,,3", names.ToString())
 
         Dim file As String = IO.Path.GetTempFileName()
         IO.File.WriteAllBytes(file, New Byte() {1, 2, 3})
