@@ -54,6 +54,7 @@ Public Class TaskSharepointGetListItemsClass
         ' At this point objClone.Fields still equals this instance's list. The helper's result
         ' takes its place in the clone only.
         objClone.Fields = TaskClass.CloneBooleanKeyValuePairList(objClone.Fields)
+        objClone.Output = CType(Me.Output.Clone(), TaskSQLOutputSettingsClass)
 
         Return objClone
     End Function

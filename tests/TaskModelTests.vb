@@ -33,6 +33,8 @@ Public Class TaskModelTests
         items.Fields.Add(New BooleanKeyValuePair(True, "Title"))
         CType(items.Clone(), TaskSharepointGetListItemsClass).Fields(0).BoolValue = False
         Assert.True(items.Fields(0).BoolValue)
+        CType(items.Clone(), TaskSharepointGetListItemsClass).Output.IncludeColumnNames = True
+        Assert.False(items.Output.IncludeColumnNames)
 
         Dim dependency As New TriggerDependencyClass
         dependency.TriggerList.Add("t1")
